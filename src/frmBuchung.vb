@@ -502,7 +502,7 @@ Public Class frmBuchung
         If Not DBEinstellungen.userfield_active(UserfieldNo) Then Exit Sub
 
         'nur bei Listen
-        If DBEinstellungen.userfield(UserfieldNo) <> clsEinstellungenDB.UserfieldFillTypes.Userlist Then Exit Sub
+        If DBEinstellungen.Userfield_FillType(UserfieldNo) <> clsEinstellungenDB.UserfieldFillTypes.Userlist Then Exit Sub
 
 
         'ist der wert schon in der liste vorhanden? 

@@ -93,7 +93,7 @@ Public Class frmBuchungTPchange
 
         If IsNothing(grdBuchungTP) Then Exit Sub
 
-        grdBuchungTP.DataSource = vbNull
+        grdBuchungTP.DataSource = Nothing
 
         If IsNothing(mdlDatenbank.Database) Then Exit Sub
 

@@ -167,8 +167,8 @@ Partial Public Class frmEinstellungenDB
     ''' </summary>
     Private Sub grdGroups_Fill()
         '--- Clear
-        grdGroupTP.DataSource = vbNull
-        grdGroupLT.DataSource = vbNull
+        grdGroupTP.DataSource = Nothing
+        grdGroupLT.DataSource = Nothing
 
         If IsNothing(Database) Then Exit Sub
 
@@ -229,8 +229,8 @@ Partial Public Class frmEinstellungenDB
 
     Private Sub grdTrash_Fill()
         '--- Clear
-        grdTrashLadungstraeger.DataSource = vbNull
-        grdTrashTauschpartner.DataSource = vbNull
+        grdTrashLadungstraeger.DataSource = Nothing
+        grdTrashTauschpartner.DataSource = Nothing
 
         If IsNothing(Database) Then Exit Sub
 

@@ -17,13 +17,13 @@ Partial Public Class frmEinstellungenDB
     Private Sub rb_autofillUserfield_3_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles rb_autofillUserfield_3.Validating
         Dim rb As RadioButton = DirectCast(sender, RadioButton)
         If rb.Checked Then
-            tmpEinstellungen.Userfield_ToFill(3) = clsEinstellungenDB.UserfieldFillTypes.AutoFill
+            tmpEinstellungen.Userfield_FillType(3) = clsEinstellungenDB.UserfieldFillTypes.AutoFill
         End If
     End Sub
     Private Sub rb_fillfromuserlistUserfield_3_Validating(ByVal sender As Object, ByVal e As System.EventArgs) Handles rb_fillfromuserlistUserfield_3.Validating
         Dim rb As RadioButton = DirectCast(sender, RadioButton)
         If rb.Checked Then
-            tmpEinstellungen.Userfield_ToFill(3) = clsEinstellungenDB.UserfieldFillTypes.Userlist
+            tmpEinstellungen.Userfield_FillType(3) = clsEinstellungenDB.UserfieldFillTypes.Userlist
         End If
     End Sub
 

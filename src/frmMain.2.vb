@@ -417,13 +417,13 @@ Partial Public Class frmMain
         ' While the field filter is active, the user field combos are left unchanged.
         If cbfilterstate.Checked = False Then
 
-            If tmpSettingsDB.get_userfield_active(1) Then
+            If tmpSettingsDB.userfield_active(1) Then
                 Fill_Userfield(1, tmpSettingsDB, cb_userfield1, 0, 0)
             End If
-            If tmpSettingsDB.get_userfield_active(2) Then
+            If tmpSettingsDB.userfield_active(2) Then
                 Fill_Userfield(2, tmpSettingsDB, cb_userfield2, 0, 0)
             End If
-            If tmpSettingsDB.get_userfield_active(3) Then
+            If tmpSettingsDB.userfield_active(3) Then
                 Fill_Userfield(3, tmpSettingsDB, cb_userfield3, 0, 0)
             End If
 

@@ -150,7 +150,7 @@ Partial Public Class frmMain
         ' The handler is detached while the data source is rebound and the selection restored, so
         ' those changes do not raise SelectionChanged. It is attached again at the end.
         RemoveHandler Me.grdTauschpartner.SelectionChanged, AddressOf Me.grdTauschpartner_SelectionChanged
-        Me.grdTauschpartner.DataSource = vbNull
+        Me.grdTauschpartner.DataSource = Nothing
 
 
         With Me.grdTauschpartner
@@ -213,7 +213,7 @@ Partial Public Class frmMain
         Dim select_all As Boolean = False
 
         RemoveHandler Me.grdLadungstraeger.SelectionChanged, AddressOf Me.grdLadungstraeger_SelectionChanged
-        Me.grdLadungstraeger.DataSource = vbNull
+        Me.grdLadungstraeger.DataSource = Nothing
 
         With Me.grdLadungstraeger
             If IsNothing(Database) Then Return select_all

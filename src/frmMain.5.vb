@@ -244,7 +244,7 @@ Partial Public Class frmMain
                 keyfieldname = "key"
         End Select
         ' Distinct passes each key once even when several selected rows share it.
-        Database.LockRecord(tab, GetSelectedKeys(grid, , keyfieldname).Distinct.ToList)
+        Database.LockRecord(tab, GetSelectedKeys(grid, , keyfieldname).Distinct.ToList, False)
         Database.CheckDBchangeState()
 
     End Sub

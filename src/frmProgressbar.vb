@@ -8,7 +8,7 @@ Public Class frmProgressbar
                                ByVal MaxValue As Decimal, _
                                ByVal Text As String, _
                                ByVal formular As Form, _
-                               ByVal WithExitButton As Boolean) As Boolean
+                               Optional ByVal WithExitButton As Boolean = False) As Boolean
 
 
     If Not Me.Visible Then

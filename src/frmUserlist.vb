@@ -22,7 +22,7 @@ Public Class frmUserlist
         grdUserlist_Fill()
     End Sub
     Private Sub grdUserlist_Fill()
-        Me.grdUserlist.DataSource = vbNull
+        Me.grdUserlist.DataSource = Nothing
 
         If IsNothing(Database) Then Exit Sub
 

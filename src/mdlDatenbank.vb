@@ -45,7 +45,7 @@ Module mdlDatenbank
             Return False
         End If
 
-        AddHandler Database.DBContentChange, AddressOf frmMain.RefreshAllGrids
+        AddHandler Database.DBContentChange, AddressOf My.Forms.frmMain.RefreshAllGrids
 
         Try
             Dim msg As String = Database.DBSpecial.TestConnection()
@@ -139,7 +139,7 @@ Module mdlDatenbank
 
             If _dt.Rows.Count > 0 Then
                 For i As Integer = 0 To _dt.Rows.Count - 1
-                    _liste.Add(New clsBenutzer(_dt.Rows(i)("key").ToString, _dt.Rows(i)("benutzername").ToString, Allgemein.CodeString(_dt.Rows(i)("kennwort").ToString), mdlDatenbank.GetRightsFromString(_dt.Rows(i)("rechte"))))
+                    _liste.Add(New clsBenutzer(_dt.Rows(i)("key").ToString, _dt.Rows(i)("benutzername").ToString, Allgemein.CodeString(_dt.Rows(i)("kennwort").ToString, False), mdlDatenbank.GetRightsFromString(_dt.Rows(i)("rechte"))))
                 Next
             End If
         Catch

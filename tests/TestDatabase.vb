@@ -1,0 +1,51 @@
+''' <summary>
+''' Helpers shared by the tests: a new database made by the program's own script and connected
+''' through ConnectToDatabase, as the Create menu does.
+''' </summary>
+Module TestDatabase
+
+    Sub New()
+        ml.setFile(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Language.txt"), True)
+    End Sub
+
+    ''' <summary>The main window as the program reaches it (its default instance), loaded.</summary>
+    Function MainForm() As frmMain
+        Dim form As frmMain = Global.Palettenkonto_v3.My.MyProject.Forms.frmMain
+        If Not form.Visible Then form.Show()
+        Return form
+    End Function
+
+    Function NewSQLiteFile() As String
+        Dim file As String = Path.Combine(Path.GetTempPath(), "pkt3test_" & Guid.NewGuid.ToString("N") & ".db")
+        Assert.Equal("", New clsDBSQLite(file).DBCreate())
+        Return file
+    End Function
+
+    ''' <summary>Creates a new SQLite database and connects to it, unlicensed.</summary>
+    Function ConnectNewSQLite() As String
+        MainForm.SetDbStatus(False)
+        Licence.Clean()
+        Dim file As String = NewSQLiteFile()
+        Assert.True(ConnectToDatabase(clsDatenbank.DBTypes.SQLite, file))
+        Return file
+    End Function
+
+    Function Count(sql As String) As Integer
+        Return CInt(Database.DBSpecial.GetDataset(sql).Tables("table").Rows(0).Item(0))
+    End Function
+
+    Function NewTauschpartner(kurzbez As String) As clsTauschpartner
+        Dim tp As New clsTauschpartner
+        tp.kurzbez = kurzbez
+        Assert.True(tp.Update())
+        Return tp
+    End Function
+
+    Function NewLadungstraeger(kurzbez As String) As clsLadungstraeger
+        Dim lt As New clsLadungstraeger
+        lt.kurzbez = kurzbez
+        Assert.True(lt.Update())
+        Return lt
+    End Function
+
+End Module
