@@ -1,0 +1,184 @@
+''' <summary>
+''' Partners, carriers, bookings and the account sheet, through the main window and the program's
+''' classes on a new SQLite database.
+''' </summary>
+Public Class AccountTests
+
+    <Fact>
+    Public Sub PartnersAndCarriersAreSavedWithinTheDemoLimits()
+        ConnectNewSQLite()
+        Dim form As frmMain = MainForm()
+        form.SetDbStatus(True)
+        Messages.Clear()
+
+        For i As Integer = 1 To GVDEMOMaxTP
+            Dim name As String = "TP" & i
+            Answer(Sub(dialog)
+                       CType(dialog, frmTauschpartner).tbkurzbez.Text = name
+                       CType(dialog, frmTauschpartner).btnok.PerformClick()
+                   End Sub)
+            form.btnTauschpartnerNew.PerformClick()
+        Next
+        Answer(Reply(DialogResult.OK))
+        form.AddToolStripMenuItem.PerformClick()
+        Assert.Equal(GVDEMOMaxTP, Count("SELECT COUNT(*) FROM tauschpartner"))
+        Assert.Equal(ml.getML("message026", "5"), Messages.Last)
+
+        For i As Integer = 1 To GVDEMOMaxLT
+            Answer(Sub(dialog)
+                       CType(dialog, frmLadungstraeger).tbkurzbez.Text = "LT" & i
+                       CType(dialog, frmLadungstraeger).btnok.PerformClick()
+                   End Sub)
+            form.AddToolStripMenuItem1.PerformClick()
+        Next
+        Answer(Reply(DialogResult.OK))
+        form.btnLadungstraegerNew.PerformClick()
+        Assert.Equal(GVDEMOMaxLT, Count("SELECT COUNT(*) FROM ladungstraeger"))
+        Assert.Equal(ml.getML("message027", "2"), Messages.Last)
+
+        Dim lt As New clsLadungstraeger
+        lt.Load(form.grdLadungstraeger.Rows(0).Cells("key").Value)
+        Assert.Equal("LT1", lt.kurzbez)
+        Assert.Equal(GVDEMOMaxTP, form.grdTauschpartner.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub BookingWithTwoLinesIsSavedLoadedAndChanged()
+        ConnectNewSQLite()
+        DBBenutzer = New clsBenutzer(0, "Tester", "")
+        Dim a As clsTauschpartner = NewTauschpartner("A")
+        Dim b As clsTauschpartner = NewTauschpartner("B")
+        Dim euro As clsLadungstraeger = NewLadungstraeger("EURO")
+        Dim gitter As clsLadungstraeger = NewLadungstraeger("GITTER")
+
+        Dim buchung As New clsBuchung(a.key, b.key, New Date(2026, 3, 1, 10, 30, 0))
+        buchung.belegnr = "L-1"
+        buchung.AddBewegung(0, euro.key, 10, 1, 4, 1, "Tausch")
+        buchung.AddBewegung(0, gitter.key, 0, 1, 3, 2, "")
+        Assert.True(buchung.UpdateComplete())
+
+        Dim geladen As New clsBuchung
+        Assert.True(geladen.Load(buchung.kopf_key))
+        Assert.Equal("L-1", geladen.belegnr)
+        Assert.Equal(New Date(2026, 3, 1, 10, 30, 0), geladen.zeit)
+        Assert.Equal("B", geladen.tp2.kurzbez)
+        Assert.Equal(2, geladen.bewegungen.Count)
+        Assert.Equal("Tester", geladen.create_user)
+
+        geladen.bewegungen(0).tp1_lt = 12
+        geladen.bewegungen(1).tp2_lt = 0
+        Assert.True(geladen.UpdateComplete())
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM bewegungen"))
+        Assert.Equal(12, Count("SELECT tp1_lt FROM bewegungen"))
+
+        ' a booking whose lines all drop to zero leaves no header behind
+        geladen.bewegungen(0).tp1_lt = 0
+        geladen.bewegungen(0).tp2_lt = 0
+        Assert.True(geladen.UpdateComplete())
+        Assert.Equal(0, Count("SELECT COUNT(*) FROM bewegungen_kopf"))
+    End Sub
+
+    <Fact>
+    Public Sub AccountSumsFollowDirectionDatesFiltersAndOpeningBalance()
+        ConnectNewSQLite()
+        Dim form As frmMain = MainForm()
+        form.SetDbStatus(True)
+        Dim main As clsTauschpartner = NewTauschpartner("MAIN")
+        Dim other As clsTauschpartner = NewTauschpartner("OTHER")
+        Dim euro As clsLadungstraeger = NewLadungstraeger("EURO")
+        Book(main.key, other.key, euro.key, 10, 0, New Date(2026, 1, 10), "A")   ' main receives 10
+        Book(other.key, main.key, euro.key, 3, 0, New Date(2026, 2, 10), "B")    ' other receives 3
+        Book(main.key, other.key, euro.key, 0, 2, New Date(2026, 3, 10), "A")    ' main gives 2
+
+        Database.mainkey = main.key
+        form.RefreshAllGrids(other.key)
+        Assert.Equal(5, Saldo(form.grdKontoSumme))                  ' 10 - 3 - 2
+        Assert.Equal(3, form.grdKonto.Rows.Count)
+
+        form.cb_abdatum.Checked = True
+        form.dtpabdatum.Value = New Date(2026, 2, 1)
+        form.cb_bisdatum.Checked = True
+        form.dtpbisdatum.Value = New Date(2026, 2, 28)
+        Assert.Equal(7, Saldo(form.grdKontoSumme))                   ' up to the end date: 10 - 3
+        Assert.Equal(10, Saldo(form.grdKontosummebefore))            ' before the start date
+        Assert.Equal(-3, Saldo(form.grdKontosummebetween))
+        Assert.Equal(1, form.grdKonto.Rows.Count)
+
+        form.cb_abdatum.Checked = False
+        form.cb_bisdatum.Checked = False
+        form.tb_belegnr.Text = "A"
+        form.cbfilterstate.Checked = True
+        Assert.Equal(8, Saldo(form.grdKontoSumme))
+        form.cbfilterstate.Checked = False
+
+        Assert.True(Database.AnfangsbestandSet(main.key, euro.key, 20))
+        form.RefreshAllGrids()
+        form.grdTauschpartner.SelectAll()
+        Assert.Equal(25, CInt(form.grdKontoSumme.Rows(0).Cells("Bestand").Value))
+    End Sub
+
+    <Fact>
+    Public Sub NewBookingFromTheMainWindowAfterTheDemoNote()
+        ConnectNewSQLite()
+        Dim form As frmMain = MainForm()
+        form.SetDbStatus(True)
+        form.generateDUMMYdata(True, GVDEMOMaxTranscations)
+        form.RefreshAllGrids()
+        Dim main As Integer = form.grdTauschpartner.Rows(0).Cells("key").Value
+        Dim other As Integer = form.grdTauschpartner.Rows(1).Cells("key").Value
+        Database.mainkey = main
+        form.RefreshAllGrids(other)
+
+        Dim shown As New List(Of String)
+        Answer(Sub(note)
+                   shown.Add(note.Name)
+                   note.DialogResult = DialogResult.OK
+               End Sub,
+               Sub(dialog)
+                   Dim buchung As frmBuchung = dialog
+                   shown.Add(dialog.Name)
+                   buchung.cbnewlt.SelectedIndex = 1
+                   buchung.buchung.bewegungen(0).tp1_lt = 7
+                   buchung.btnok.PerformClick()
+               End Sub)
+        form.btntransact.PerformClick()
+
+        Assert.Equal({"frmDEMOHinweis", "frmBuchung"}, shown)
+        Assert.Equal(GVDEMOMaxTranscations + 1, Count("SELECT COUNT(*) FROM bewegungen_kopf"))
+        Assert.Equal(7, Count("SELECT tp1_lt FROM bewegungen WHERE bewegungen_kopf_key = (SELECT max(key) FROM bewegungen_kopf)"))
+        Assert.Equal(main, Count("SELECT tp1_key FROM bewegungen_kopf WHERE key = (SELECT max(key) FROM bewegungen_kopf)"))
+    End Sub
+
+    <Fact>
+    Public Sub LockedRecordIsRefusedToASecondEdit()
+        ConnectNewSQLite()
+        Dim form As frmMain = MainForm()
+        form.SetDbStatus(True)
+        Dim tp As clsTauschpartner = NewTauschpartner("A")
+        Assert.True(tp.Locking(True))
+        form.RefreshAllGrids(tp.key)
+
+        Messages.Clear()
+        Answer(Reply(DialogResult.OK))
+        form.EditToolStripMenuItem.PerformClick()
+        Assert.Equal(ml.getML("message017"), Messages.Single)
+
+        tp.Locking(False)
+        Dim zweiter As New clsTauschpartner
+        zweiter.Load(tp.key)
+        Assert.False(zweiter.lock)
+    End Sub
+
+    Private Sub Book(tp1 As Integer, tp2 As Integer, lt As Integer, tp1_lt As Integer, tp2_lt As Integer, zeit As Date, belegnr As String)
+        If DBBenutzer Is Nothing Then DBBenutzer = New clsBenutzer(0, "Tester", "")
+        Dim buchung As New clsBuchung(tp1, tp2, zeit)
+        buchung.belegnr = belegnr
+        buchung.AddBewegung(0, lt, tp1_lt, 1, tp2_lt, 1, "")
+        Assert.True(buchung.UpdateComplete())
+    End Sub
+
+    Private Function Saldo(grid As DataGridView) As Integer
+        Return CInt(grid.Rows(0).Cells("Saldo").Value)
+    End Function
+
+End Class

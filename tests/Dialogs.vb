@@ -1,0 +1,37 @@
+Imports System.Reflection
+
+''' <summary>
+''' Answers the program's modal windows (its dialogs and message boxes) in a test: each handler in
+''' turn gets the next modal window that opens, and the texts of the message boxes are kept.
+''' </summary>
+Module Dialogs
+
+    Private ReadOnly handlers As New Queue(Of Action(Of Form))
+    Private ReadOnly handled As New HashSet(Of Form)
+    Private WithEvents poll As New Timer With {.Interval = 50}
+    Public ReadOnly Messages As New List(Of String)
+
+    Sub Answer(ParamArray actions() As Action(Of Form))
+        For Each action In actions
+            handlers.Enqueue(action)
+        Next
+        poll.Start()
+    End Sub
+
+    ''' <summary>Closes the window with the given result, as its button would.</summary>
+    Function Reply(result As DialogResult) As Action(Of Form)
+        Return Sub(window) window.DialogResult = result
+    End Function
+
+    Private Sub poll_Tick(sender As Object, e As EventArgs) Handles poll.Tick
+        For Each window As Form In Application.OpenForms.Cast(Of Form).ToList
+            If handlers.Count > 0 AndAlso window.Visible AndAlso window.Modal AndAlso handled.Add(window) Then
+                Dim text As FieldInfo = window.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                If text IsNot Nothing Then Messages.Add(CStr(text.GetValue(window)))
+                handlers.Dequeue()(window)
+            End If
+        Next
+        If handlers.Count = 0 Then poll.Stop()
+    End Sub
+
+End Module
