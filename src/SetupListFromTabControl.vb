@@ -48,7 +48,7 @@ Public Class SetupListFromTabControl
                         .Columns(I).Width = 15
                     Case "BackgroundImage"
                         .Columns(I).DisplayIndex = 0
-                        .Columns(I).Width = 3
+                        .Columns(I).Width = 5
                     Case Else
                         .Columns(I).Visible = False
                 End Select
@@ -56,7 +56,7 @@ Public Class SetupListFromTabControl
             Next
         End With
         ' This needs at least one tab page, or there is no first cell.
-        lstEinstellungen.FirstDisplayedCell.Selected = True
+        lstEinstellungen.Rows(0).Selected = True
         AddHandler lstEinstellungen.SelectionChanged, AddressOf lstEinstellungen_SelectionChanged
     End Sub
 

@@ -127,6 +127,20 @@ Partial Public Class frmMain
 
 #Region "Menus and buttons"
 
+    ' Position of the licence text running through the status bar field.
+    Private LicenceTextPos As Integer
+
+    ''' <summary>
+    ''' Paints the licence text into its status bar field, a step further on each repaint
+    ''' (tmrLicenseText repaints every 200 ms).
+    ''' </summary>
+    Private Sub ss_register_Paint(sender As Object, e As PaintEventArgs) Handles ss_register.Paint
+        Dim text As String = GetLicenceInfo(Licence).Replace(vbNewLine, "  ").Trim
+        Dim width As Integer = CInt(e.Graphics.MeasureString(text, ss_register.Font).Width)
+        LicenceTextPos = (LicenceTextPos + 2) Mod (ss_register.Width + width)
+        e.Graphics.DrawString(text, ss_register.Font, Brushes.Black, ss_register.Width - LicenceTextPos, 2)
+    End Sub
+
     Private Sub mnuSetupToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles mnuSetupToolStripMenuItem.Click
         EinstellungenClient_Open()
     End Sub

@@ -23,14 +23,15 @@ Module Dialogs
         Return Sub(window) window.DialogResult = result
     End Function
 
+    ''' <summary>Only the newest modal window is answered, the one in front.</summary>
     Private Sub poll_Tick(sender As Object, e As EventArgs) Handles poll.Tick
-        For Each window As Form In Application.OpenForms.Cast(Of Form).ToList
-            If handlers.Count > 0 AndAlso window.Visible AndAlso window.Modal AndAlso handled.Add(window) Then
-                Dim text As FieldInfo = window.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                If text IsNot Nothing Then Messages.Add(CStr(text.GetValue(window)))
-                handlers.Dequeue()(window)
-            End If
-        Next
+        Dim window As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(w) w.Visible AndAlso w.Modal)
+        If handlers.Count > 0 AndAlso window IsNot Nothing AndAlso handled.Add(window) Then
+            Dim text As FieldInfo = window.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            If text IsNot Nothing Then Messages.Add(CStr(text.GetValue(window)))
+            ' run after this tick, so that a window the handler opens is answered by the next ones
+            window.BeginInvoke(handlers.Dequeue(), window)
+        End If
         If handlers.Count = 0 Then poll.Stop()
     End Sub
 
