@@ -45,10 +45,10 @@ Public Class SetupListFromTabControl
                 Select Case .Columns(I).DataPropertyName
                     Case "Text"
                         .Columns(I).DisplayIndex = 1
-                        .Columns(I).Width = 15
+                        .Columns(I).FillWeight = 15
                     Case "BackgroundImage"
                         .Columns(I).DisplayIndex = 0
-                        .Columns(I).Width = 5
+                        .Columns(I).FillWeight = 3
                     Case Else
                         .Columns(I).Visible = False
                 End Select

@@ -183,20 +183,17 @@ Partial Class frmBuchung
         '
         'FlowLayoutPanel2
         '
-        Me.FlowLayoutPanel2.AutoSize = True
         Me.FlowLayoutPanel2.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.FlowLayoutPanel2.Controls.Add(Me.gb_buchungsinfo)
         Me.FlowLayoutPanel2.Controls.Add(Me.gb_bewegungen)
         Me.FlowLayoutPanel2.Controls.Add(Me.gbcontrols)
         Me.FlowLayoutPanel2.Location = New System.Drawing.Point(10, 173)
-        Me.FlowLayoutPanel2.MaximumSize = New System.Drawing.Size(550, 0)
         Me.FlowLayoutPanel2.Name = "FlowLayoutPanel2"
         Me.FlowLayoutPanel2.Size = New System.Drawing.Size(550, 523)
         Me.FlowLayoutPanel2.TabIndex = 48
         '
         'gb_buchungsinfo
         '
-        Me.gb_buchungsinfo.AutoSize = True
         Me.gb_buchungsinfo.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.gb_buchungsinfo.Controls.Add(Me.FlowLayoutPanel1)
         Me.gb_buchungsinfo.Location = New System.Drawing.Point(3, 3)
@@ -208,7 +205,6 @@ Partial Class frmBuchung
         '
         'FlowLayoutPanel1
         '
-        Me.FlowLayoutPanel1.AutoSize = True
         Me.FlowLayoutPanel1.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.FlowLayoutPanel1.Controls.Add(lbl_date)
         Me.FlowLayoutPanel1.Controls.Add(Me.dtpdatum)
@@ -227,7 +223,6 @@ Partial Class frmBuchung
         Me.FlowLayoutPanel1.Controls.Add(Me.cbuserfield3)
         Me.FlowLayoutPanel1.Controls.Add(Me.btnadduserlist_3)
         Me.FlowLayoutPanel1.Location = New System.Drawing.Point(3, 16)
-        Me.FlowLayoutPanel1.MaximumSize = New System.Drawing.Size(536, 0)
         Me.FlowLayoutPanel1.Name = "FlowLayoutPanel1"
         Me.FlowLayoutPanel1.Padding = New System.Windows.Forms.Padding(6, 6, 6, 0)
         Me.FlowLayoutPanel1.Size = New System.Drawing.Size(531, 180)
@@ -450,7 +445,6 @@ Partial Class frmBuchung
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.AutoSize = True
         Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.ClientSize = New System.Drawing.Size(569, 715)
         Me.Controls.Add(Me.FlowLayoutPanel2)

@@ -138,6 +138,7 @@ Partial Public Class frmMain
         Dim text As String = GetLicenceInfo(Licence).Replace(vbNewLine, "  ").Trim
         Dim width As Integer = CInt(e.Graphics.MeasureString(text, ss_register.Font).Width)
         LicenceTextPos = (LicenceTextPos + 2) Mod (ss_register.Width + width)
+        e.Graphics.SetClip(New Rectangle(0, 0, ss_register.Width, ss_register.Height))
         e.Graphics.DrawString(text, ss_register.Font, Brushes.Black, ss_register.Width - LicenceTextPos, 2)
     End Sub
 
