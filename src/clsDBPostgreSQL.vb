@@ -21,7 +21,7 @@ Public Class clsDBPostgreSQL
 
         result = "Server= " & sDBserver & ";"
         result &= "Port= " & sDBport & ";"
-        result &= "User= " & sDBusername & ";"
+        result &= "Username= " & sDBusername & ";"
         result &= "Password= " & sDBpassword & ";"
         result &= "Database= " & sDBName & ";"
         ' Allows statements up to 120 seconds before they time out.
@@ -85,7 +85,7 @@ Public Class clsDBPostgreSQL
         ' No Database entry here, because the database to be created does not exist yet.
         constring = "Server= " & sDBserver & ";"
         constring &= "Port= " & sDBport & ";"
-        constring &= "User= " & sDBusername & ";"
+        constring &= "Username= " & sDBusername & ";"
         constring &= "Password= " & sDBpassword & ";"
 
         DBConnection = New NpgsqlConnection(constring)
@@ -105,8 +105,8 @@ Public Class clsDBPostgreSQL
             Return strError
         End Try
 
-        command.Dispose()
         command.Connection.Close()
+        command.Dispose()
         command = Nothing
 
         ' Builds the schema through the main connection, which does name the new database.
@@ -147,6 +147,12 @@ Public Class clsDBPostgreSQL
             da.Fill(result, "table")
         End Using
         DBConnection.Close()
+        ' PostgreSQL folds unquoted aliases to lower case; the columns get back the case that the
+        ' statement gives them ("... as Eingang"), by which the grids look them up.
+        For Each column As DataColumn In result.Tables("table").Columns
+            Dim alias_ = System.Text.RegularExpressions.Regex.Match(stm, "\bas\s+(" & column.ColumnName & ")\b", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+            If alias_.Success Then column.ColumnName = alias_.Groups(1).Value
+        Next
         Return result
     End Function
     Public Sub FillDatasetWithDataAdapter(stm As String, ByRef ds As DataSet, tablename As String) Implements IDBSpecial.FillDatasetWithDataAdapter
