@@ -8,13 +8,18 @@ Module Dialogs
 
     Private ReadOnly handlers As New Queue(Of Action(Of Form))
     Private ReadOnly handled As New HashSet(Of Form)
-    Private WithEvents poll As New Timer With {.Interval = 50}
+    ' a window timer ticks on the thread that made it, so each test thread gets its own
+    <ThreadStatic> Private poll As Timer
     Public ReadOnly Messages As New List(Of String)
 
     Sub Answer(ParamArray actions() As Action(Of Form))
         For Each action In actions
             handlers.Enqueue(action)
         Next
+        If poll Is Nothing Then
+            poll = New Timer With {.Interval = 50}
+            AddHandler poll.Tick, AddressOf poll_Tick
+        End If
         poll.Start()
     End Sub
 
@@ -24,7 +29,7 @@ Module Dialogs
     End Function
 
     ''' <summary>Only the newest modal window is answered, the one in front.</summary>
-    Private Sub poll_Tick(sender As Object, e As EventArgs) Handles poll.Tick
+    Private Sub poll_Tick(sender As Object, e As EventArgs)
         Dim window As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(w) w.Visible AndAlso w.Modal)
         If handlers.Count > 0 AndAlso window IsNot Nothing AndAlso handled.Add(window) Then
             Dim text As FieldInfo = window.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)

@@ -36,7 +36,7 @@ Namespace FastReport
         Public Sub Load(fileName As String)
             sTemplate = fileName
             Pages.Clear()
-            For Each page In XDocument.Load(fileName).Descendants("ReportPage")
+            For Each page In XDocument.Load(IO.File.OpenRead(fileName)).Descendants("ReportPage")
                 Pages.Add(New ReportPage With {.Name = CStr(page.Attribute("Name"))})
             Next
         End Sub
