@@ -496,7 +496,7 @@ Module mdlDatenbank
         End If
 
         _SQL = "BEGIN TRANSACTION"
-        If Not Database.DBSpecial.ExecuteNonQuery(_SQL, , , False) Then
+        If Not Database.DBSpecial.ExecuteNonQuery(_SQL, , True, False) Then
             Return False
         End If
 
@@ -516,19 +516,19 @@ Module mdlDatenbank
                 If _SQL.StartsWith("-- MAXKEY") Then
                     Dim _s() As String = Split(_SQL, "|")
                     If Database.DBType = clsDatenbank.DBTypes.SQLite Then
-                        If Not Database.DBSpecial.ExecuteNonQuery("UPDATE sqlite_sequence SET seq=" & CLng(_s(3)) & " WHERE name='" & _s(1) & "';", , True) Then
+                        If Not Database.DBSpecial.ExecuteNonQuery("UPDATE sqlite_sequence SET seq=" & CLng(_s(3)) & " WHERE name='" & _s(1) & "';", , True, True) Then
                             Return False
                         End If
                     ElseIf Database.DBType = clsDatenbank.DBTypes.PostgreSQL Then
-                        If Not Database.DBSpecial.ExecuteNonQuery("ALTER SEQUENCE " & _s(1) & "_" & _s(2) & "_seq RESTART WITH " & CLng(_s(3)) + 1 & ";") Then
+                        If Not Database.DBSpecial.ExecuteNonQuery("ALTER SEQUENCE " & _s(1) & "_" & _s(2) & "_seq RESTART WITH " & CLng(_s(3)) + 1 & ";", , True, True) Then
                             Return False
                         End If
                     End If
-                Else
+                ElseIf Not _SQL.StartsWith("--") Then
                     If _SQL.IndexOf("%**vbcrlf**%") > -1 Then
                         _SQL = _SQL.Replace("%**vbcrlf**%", vbCrLf)
                     End If
-                    If Not Database.DBSpecial.ExecuteNonQuery(_SQL) Then
+                    If Not Database.DBSpecial.ExecuteNonQuery(_SQL, , True, True) Then
                         Return False
                     End If
                 End If
@@ -538,7 +538,7 @@ Module mdlDatenbank
         _sr.Close()
 
         _SQL = "COMMIT TRANSACTION"
-        If Not Database.DBSpecial.ExecuteNonQuery(_SQL, , False) Then
+        If Not Database.DBSpecial.ExecuteNonQuery(_SQL, , False, True) Then
             Return False
         End If
 

@@ -7,7 +7,7 @@ Imports System.Reflection
 Module Dialogs
 
     Private ReadOnly handlers As New Queue(Of Action(Of Form))
-    Private ReadOnly handled As New HashSet(Of Form)
+    Private lastHandled As Form
     ' a window timer ticks on the thread that made it, so each test thread gets its own
     <ThreadStatic> Private poll As Timer
     Public ReadOnly Messages As New List(Of String)
@@ -31,7 +31,8 @@ Module Dialogs
     ''' <summary>Only the newest modal window is answered, the one in front.</summary>
     Private Sub poll_Tick(sender As Object, e As EventArgs)
         Dim window As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(w) w.Visible AndAlso w.Modal)
-        If handlers.Count > 0 AndAlso window IsNot Nothing AndAlso handled.Add(window) Then
+        If handlers.Count > 0 AndAlso window IsNot Nothing AndAlso window IsNot lastHandled Then
+            lastHandled = window
             Dim text As FieldInfo = window.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             If text IsNot Nothing Then Messages.Add(CStr(text.GetValue(window)))
             ' run after this tick, so that a window the handler opens is answered by the next ones

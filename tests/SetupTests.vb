@@ -1,0 +1,217 @@
+''' <summary>
+''' Database setup, users and login, trash, autonumber, groups, backup and restore, grid layouts,
+''' through the program's classes and windows on a new SQLite database.
+''' </summary>
+Public Class SetupTests
+
+    Private Function NewUser(name As String, password As String, mayCreatePartners As Boolean) As clsBenutzer
+        Dim rechte As New clsRechtgruppe
+        rechte.rightGroupTauschpartner.rightCreate = mayCreatePartners
+        rechte.rightGroupTauschpartner.rightEdit = True
+        rechte.rightGroupTransaction.rightEditKill = True
+        Dim benutzer As New clsBenutzer(0, name, password, rechte)
+        Assert.True(benutzer.Update())
+        Return benutzer
+    End Function
+
+    <Fact>
+    Public Sub RightsAreStoredAndLoginAcceptsOnlyTheRightPassword()
+        Dim file As String = ConnectNewSQLite()
+        Dim anna As clsBenutzer = NewUser("anna", "geheim1", False)
+        Dim loaded As clsBenutzer = BenutzerLoadAll.Single
+        Assert.Equal("geheim1", loaded.kennwort)
+        Assert.Equal(GenerateRightString(anna), GenerateRightString(loaded))
+        Assert.False(loaded.Rechtgruppe.rightGroupTauschpartner.rightCreate)
+        Assert.True(loaded.Rechtgruppe.rightGroupTransaction.rightEditKill)
+        Assert.Equal(GenerateRightString(loaded), GenerateRightString(New clsBenutzer(0, "", "", GetRightsFromString(GenerateRightString(loaded)))))
+
+        Database.SystemSet("benutzersteuerung", "1")
+        MainForm.SetDbStatus(False)
+        Messages.Clear()
+        Answer(Sub(login)
+                   CType(login, frmLogin).tbloginusername.Text = "anna"
+                   CType(login, frmLogin).tbloginpassword.Text = "falsch"
+                   CType(login, frmLogin).btnok.PerformClick()
+               End Sub,
+               Reply(DialogResult.OK),
+               Sub(login) CType(login, frmLogin).btnexit.PerformClick())
+        MainForm.SetDbStatus(ConnectToDatabase(clsDatenbank.DBTypes.SQLite, file))
+        Assert.Equal(ml.getML("message012"), Messages.Single)
+        Assert.Null(Database)
+
+        Answer(Sub(login)
+                   CType(login, frmLogin).tbloginusername.Text = "ANNA"
+                   CType(login, frmLogin).tbloginpassword.Text = "geheim1"
+                   CType(login, frmLogin).btnok.PerformClick()
+               End Sub)
+        MainForm.SetDbStatus(ConnectToDatabase(clsDatenbank.DBTypes.SQLite, file))
+        Assert.Equal("anna", DBBenutzer.benutzername)
+
+        Answer(Reply(DialogResult.OK))
+        MainForm.btnTauschpartnerNew.PerformClick()
+        Assert.Equal(ml.getML("message013"), Messages.Last)
+        Assert.Equal(0, Count("SELECT COUNT(*) FROM tauschpartner"))
+    End Sub
+
+    <Fact>
+    Public Sub DatabaseSettingsAreSavedAndLoaded()
+        ConnectNewSQLite()
+        Dim settings As New clsEinstellungenDB
+        settings.Load()
+        settings.userfield_name(2) = "Fahrer"
+        settings.userfield_active(2) = True
+        settings.Userfield_FillType(2) = clsEinstellungenDB.UserfieldFillTypes.Userlist
+        settings.BuchungOhneZeit = True
+        settings.DBcheckIntervall = 30
+        settings.AutonumberMask = "R-####"
+        settings.AutonumberField = New clsAutonumfield(clsEinstellungenDB.AutonumField.belegnr)
+        settings.colDoublecheckfields.First(Function(f) f.eName = clsEinstellungenDB.DoubleCheckField.text).Checked = True
+        settings.UpdateAll()
+
+        Dim liste As New clsUserlist(2)
+        liste.AddData(New clsUserlistData With {.value = "Meier", .changed = True})
+        Assert.True(liste.WriteToDB())
+
+        Dim loaded As New clsEinstellungenDB
+        loaded.Load()
+        Assert.Equal("Fahrer", loaded.userfield_name(2))
+        Assert.True(loaded.userfield_active(2))
+        Assert.False(loaded.userfield_active(1))
+        Assert.Equal(clsEinstellungenDB.UserfieldFillTypes.Userlist, loaded.Userfield_FillType(2))
+        Assert.True(loaded.BuchungOhneZeit)
+        Assert.Equal(30, loaded.DBcheckIntervall)
+        Assert.Equal("R-####", loaded.AutonumberMask)
+        Assert.Equal("belegnr", loaded.AutonumberField.ENUMName)
+        Assert.True(loaded.colDoublecheckfields.First(Function(f) f.eName = clsEinstellungenDB.DoubleCheckField.text).Checked)
+
+        Dim combo As New ComboBox
+        Fill_Userfield(2, loaded, combo)
+        Assert.Equal("Meier", CType(combo.DataSource, DataTable).Rows(0)("value"))
+        Assert.Equal("Meier", New clsUserlist(2).Data.Single.value)
+    End Sub
+
+    <Fact>
+    Public Sub TrashRestoresAndDeletesForGoodWithTheBookings()
+        ConnectNewSQLite()
+        DBBenutzer = New clsBenutzer(0, "Tester", "")
+        Dim a As clsTauschpartner = NewTauschpartner("A")
+        Dim b As clsTauschpartner = NewTauschpartner("B")
+        Dim c As clsTauschpartner = NewTauschpartner("C")
+        Dim euro As clsLadungstraeger = NewLadungstraeger("EURO")
+        Dim gitter As clsLadungstraeger = NewLadungstraeger("GITTER")
+        For Each booking In {(a.key, b.key, euro.key), (a.key, c.key, euro.key), (a.key, c.key, gitter.key)}
+            Dim buchung As New clsBuchung(booking.Item1, booking.Item2, Now)
+            buchung.AddBewegung(0, booking.Item3, 1, 1, 0, 1, "")
+            Assert.True(buchung.UpdateComplete())
+        Next
+
+        Assert.True(Database.killRecord("tauschpartner", New List(Of Integer) From {b.key}, True))
+        Assert.False(Database.CheckIfTPkeyExists(b.key))
+        Assert.True(Database.killRecord("tauschpartner", New List(Of Integer) From {b.key}, False))
+        Assert.True(Database.CheckIfTPkeyExists(b.key))
+
+        Assert.True(Database.killTauschpartner(New List(Of Integer) From {b.key}))
+        Assert.Equal(2, Count("SELECT COUNT(*) FROM bewegungen_kopf"))
+        Assert.Equal(2, Count("SELECT COUNT(*) FROM bewegungen"))
+
+        Assert.True(Database.killLadungstraeger(New List(Of Integer) From {gitter.key}))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM bewegungen_kopf"))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM bewegungen WHERE lt_key = " & euro.key))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM ladungstraeger"))
+    End Sub
+
+    <Fact>
+    Public Sub NewBookingTakesTheNextAutonumber()
+        ConnectNewSQLite()
+        Dim form As frmMain = MainForm()
+        form.SetDbStatus(True)
+        Dim main As clsTauschpartner = NewTauschpartner("MAIN")
+        Dim other As clsTauschpartner = NewTauschpartner("OTHER")
+        Database.SystemSet("AutonumField", "belegnr")
+        Database.SystemSet("AutonumMask", "R-####")
+        Database.SystemSet("AutonumNextNum", "42")
+        Database.mainkey = main.key
+        form.RefreshAllGrids(other.key)
+
+        Dim belegnr As String = ""
+        Answer(Sub(dialog)
+                   belegnr = CType(dialog, frmBuchung).tbbelegnr.Text
+                   CType(dialog, frmBuchung).btnexit.PerformClick()
+               End Sub)
+        form.btntransact.PerformClick()
+        Assert.Equal("R-0042", belegnr)
+        Assert.Equal("43", Database.SystemGet("AutonumNextNum"))
+    End Sub
+
+    <Fact>
+    Public Sub GroupsAndTheirMembersAreWrittenAndCleaned()
+        ConnectNewSQLite()
+        DBBenutzer = New clsBenutzer(0, "Tester", "")
+        Dim a As clsTauschpartner = NewTauschpartner("A")
+        Dim gruppen As New clsGruppeWithGroups(Elementtypes.tp)
+        gruppen.Add("Nord")
+        gruppen.Groupelements(0).changed = True
+        gruppen.WriteToDB()
+        Dim nord As Integer = Count("SELECT key FROM groups WHERE name = 'Nord' AND type = 'tp'")
+
+        Dim mitglieder As New clsGrouprelationsForElements
+        mitglieder.LoadElements(Elementtypes.tp, nord)
+        mitglieder.AddKey(a.key)
+        Assert.True(mitglieder.WriteToDB())
+        Dim geladen As New clsTauschpartner
+        geladen.Load(a.key)
+        Assert.Equal({nord}, geladen.Groups.colInKey)
+
+        Dim neu As New clsGruppeWithGroups(Elementtypes.tp)
+        Assert.Equal("Nord", neu.Groupelements.Single.name)
+        neu.RemoveData(neu.Groupelements.Single)
+        neu.WriteToDB()
+        clsGrouprelationBase.CleanGarbageInDB()
+        Assert.Equal(0, Count("SELECT COUNT(*) FROM grouprelations"))
+    End Sub
+
+    <Fact>
+    Public Sub BackupRestoresEveryRecordAndKeyIntoANewDatabase()
+        ConnectNewSQLite()
+        Dim form As frmMain = MainForm()
+        form.generateDUMMYdata(True, 20)
+        NewUser("anna", "geheim1", True)
+        Database.SystemSet("userfield1_name", "Fahrer's")
+        Dim tables As String() = {"tauschpartner", "ladungstraeger", "bewegungen_kopf", "bewegungen", "benutzer"}
+        Dim before As String() = tables.Select(Function(t) Count("SELECT COUNT(*) FROM " & t) & "/" & Count("SELECT max(key) FROM " & t)).ToArray
+
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "pkt3backup_" & Guid.NewGuid.ToString("N"))
+        Assert.True(BackupDatabase(folder, form))
+        Dim file As String = Directory.GetFiles(folder, "*.pkt3backup").Single
+
+        ConnectNewSQLite()
+        Assert.True(RestoreDatabase(file, form))
+        Assert.Equal(before, tables.Select(Function(t) Count("SELECT COUNT(*) FROM " & t) & "/" & Count("SELECT max(key) FROM " & t)).ToArray)
+        Assert.Equal("Fahrer's", Database.SystemGet("userfield1_name"))
+        Assert.Equal("geheim1", BenutzerLoadAll.Single.kennwort)
+        Assert.Equal(Count("SELECT max(key) FROM tauschpartner") + 1, CInt(NewTauschpartner("NEU").key))
+    End Sub
+
+    <Fact>
+    Public Sub GridLayoutIsSavedPerUserAndApplied()
+        ConnectNewSQLite()
+        Dim form As frmMain = MainForm()
+        form.SetDbStatus(True)
+        NewTauschpartner("A")
+        form.RefreshAllGrids()
+        Dim grid As DataGridView = form.grdTauschpartner
+        Assert.False(grid.Columns("key").Visible)
+        Assert.True(grid.Columns("bez1").Visible)
+
+        grid.Columns("bez1").Visible = False
+        Database.SystemSet(grid.Name & "|benutzerkey_" & DBBenutzer.key, grd_GetColumnState(grid))
+        grid.Columns("bez1").Visible = True
+        grd_SetColumnState(grid)
+        Assert.False(grid.Columns("bez1").Visible)
+
+        Database.DBSpecial.ExecuteNonQuery("DELETE FROM system WHERE key = 'grdtauschpartner|benutzerkey_0'")
+        grd_SetColumnState(grid)
+        Assert.True(grid.Columns("bez1").Visible)
+    End Sub
+
+End Class
