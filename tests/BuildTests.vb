@@ -10,6 +10,7 @@ Public Class BuildTests
     Public Sub CreatedDatabaseConnectsWithVersionAndCountsChanges()
         ConnectNewSQLite()
         Assert.Equal("3.0.0.0", Database.SystemGet("version"))
+        Assert.Equal("5432", Global.Palettenkonto_v3.My.MySettings.Default.PostgreSQL_port)
 
         Dim before As Integer = Count("SELECT value FROM tablechanges WHERE tablename = 'tauschpartner'")
         NewTauschpartner("A")
