@@ -23,7 +23,6 @@ Partial Public Class frmMain
 
             Database.CheckDBchangeState(False)
             RefreshUserfields()
-            refresh_mainpartner()
             RefreshAllGrids()
             tmrDBcheck.Enabled = True
         Else

@@ -169,14 +169,6 @@ Public Class AccountTests
         Assert.False(zweiter.lock)
     End Sub
 
-    Private Sub Book(tp1 As Integer, tp2 As Integer, lt As Integer, tp1_lt As Integer, tp2_lt As Integer, zeit As Date, belegnr As String)
-        If DBBenutzer Is Nothing Then DBBenutzer = New clsBenutzer(0, "Tester", "")
-        Dim buchung As New clsBuchung(tp1, tp2, zeit)
-        buchung.belegnr = belegnr
-        buchung.AddBewegung(0, lt, tp1_lt, 1, tp2_lt, 1, "")
-        Assert.True(buchung.UpdateComplete())
-    End Sub
-
     Private Function Saldo(grid As DataGridView) As Integer
         Return CInt(grid.Rows(0).Cells("Saldo").Value)
     End Function

@@ -30,9 +30,7 @@ Public Class PostgreSQLTests
         Assert.Equal(2, CInt(b.key))
         Assert.Equal(2, Count("SELECT value FROM tablechanges WHERE tablename = 'tauschpartner'"))
 
-        Dim buchung As New clsBuchung(a.key, b.key, Now)
-        buchung.AddBewegung(0, NewLadungstraeger("EURO").key, 5, 1, 0, 1, "")
-        Assert.True(buchung.UpdateComplete())
+        Dim buchung As clsBuchung = Book(a.key, b.key, NewLadungstraeger("EURO").key, 5, 0, Now)
         Assert.Equal(1, buchung.kopf_key)
         Assert.Equal(1, Count("SELECT bewegungen_kopf_key FROM bewegungen"))
 
@@ -50,9 +48,7 @@ Public Class PostgreSQLTests
         Dim other As clsTauschpartner = NewTauschpartner("OTHER")
         Dim euro As clsLadungstraeger = NewLadungstraeger("EURO")
         For Each b In {(main.key, other.key, 10, 0), (other.key, main.key, 3, 0), (main.key, other.key, 0, 2)}
-            Dim buchung As New clsBuchung(b.Item1, b.Item2, New Date(2026, 1, 10))
-            buchung.AddBewegung(0, euro.key, b.Item3, 1, b.Item4, 1, "")
-            Assert.True(buchung.UpdateComplete())
+            Book(b.Item1, b.Item2, euro.key, b.Item3, b.Item4, New Date(2026, 1, 10))
         Next
 
         Database.mainkey = main.key

@@ -28,10 +28,7 @@ Public Class ReportTests
         Dim euro As clsLadungstraeger = NewLadungstraeger("EURO")
         Dim gitter As clsLadungstraeger = NewLadungstraeger("GITTER")
         For Each booking In {(main.key, b.key, euro.key, "in-B"), (c.key, main.key, euro.key, "in-C"), (main.key, d.key, euro.key, "out-D"), (main.key, b.key, gitter.key, "gitter-B")}
-            Dim buchung As New clsBuchung(booking.Item1, booking.Item2, New Date(2026, 5, 1))
-            buchung.belegnr = booking.Item4
-            buchung.AddBewegung(0, booking.Item3, 4, 1, 0, 1, "")
-            Assert.True(buchung.UpdateComplete())
+            Book(booking.Item1, booking.Item2, booking.Item3, 4, 0, New Date(2026, 5, 1), booking.Item4)
         Next
 
         MakeAuswertung(main.key, b.key & "," & c.key, euro.key, GetTimestamp(New Date(2026, 1, 1)), 0, True, "in-%", "", "", "", "", "", 0, False, Template)

@@ -100,9 +100,7 @@ Public Class SetupTests
         Dim euro As clsLadungstraeger = NewLadungstraeger("EURO")
         Dim gitter As clsLadungstraeger = NewLadungstraeger("GITTER")
         For Each booking In {(a.key, b.key, euro.key), (a.key, c.key, euro.key), (a.key, c.key, gitter.key)}
-            Dim buchung As New clsBuchung(booking.Item1, booking.Item2, Now)
-            buchung.AddBewegung(0, booking.Item3, 1, 1, 0, 1, "")
-            Assert.True(buchung.UpdateComplete())
+            Book(booking.Item1, booking.Item2, booking.Item3, 1, 0, Now)
         Next
 
         Assert.True(Database.killRecord("tauschpartner", New List(Of Integer) From {b.key}, True))

@@ -41,6 +41,16 @@ Module TestDatabase
         Return tp
     End Function
 
+    ''' <summary>Saves a booking with one carrier line, as the booking dialog does.</summary>
+    Function Book(tp1 As Integer, tp2 As Integer, lt As Integer, tp1_lt As Integer, tp2_lt As Integer, zeit As Date, Optional belegnr As String = "") As clsBuchung
+        If DBBenutzer Is Nothing Then DBBenutzer = New clsBenutzer(0, "Tester", "")
+        Dim buchung As New clsBuchung(tp1, tp2, zeit)
+        buchung.belegnr = belegnr
+        buchung.AddBewegung(0, lt, tp1_lt, 1, tp2_lt, 1, "")
+        Assert.True(buchung.UpdateComplete())
+        Return buchung
+    End Function
+
     Function NewLadungstraeger(kurzbez As String) As clsLadungstraeger
         Dim lt As New clsLadungstraeger
         lt.kurzbez = kurzbez

@@ -91,10 +91,11 @@ Namespace FastReport
 
         Private Sub OpenWindow(title As String)
             Dim window As New Form With {.Name = "FastReportWindow", .Text = title & " - " & IO.Path.GetFileName(sTemplate), .Width = 900, .Height = 600}
-            window.Controls.Add(New TextBox With {.Name = "txtReport", .Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .WordWrap = False, .Dock = DockStyle.Fill, .Text = Describe().Replace(Environment.NewLine, vbCrLf)})
+            Dim text As New TextBox With {.Name = "txtReport", .Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .WordWrap = False, .Dock = DockStyle.Fill, .Text = Describe().Replace(Environment.NewLine, vbCrLf)}
+            window.Controls.Add(text)
             window.Show()
-            window.Controls("txtReport").Select()
-            CType(window.Controls("txtReport"), TextBox).Select(0, 0)
+            text.Select()
+            text.Select(0, 0)
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
