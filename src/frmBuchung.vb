@@ -74,8 +74,8 @@ Public Class frmBuchung
         ' These bindings must exist before Autonum runs. The generated value is written to the
         ' control's Text and only reaches buchung through the binding. Adding the binding
         ' afterwards would load the field's old value back over it.
-        dtpdatum.DataBindings.Add("value", buchung, "zeit", True, DataSourceUpdateMode.OnPropertyChanged)
-        dtpzeit.DataBindings.Add("value", buchung, "zeit", True, DataSourceUpdateMode.OnPropertyChanged)
+        dtpdatum.DataBindings.Add("Value", buchung, "zeit", True, DataSourceUpdateMode.OnPropertyChanged)
+        dtpzeit.DataBindings.Add("Value", buchung, "zeit", True, DataSourceUpdateMode.OnPropertyChanged)
         tbbelegnr.DataBindings.Add("Text", buchung, "belegnr", True, DataSourceUpdateMode.OnPropertyChanged)
         tbtext.DataBindings.Add("Text", buchung, "text", True, DataSourceUpdateMode.OnPropertyChanged)
         cbuserfield1.DataBindings.Add("Text", buchung, "userfield1", True, DataSourceUpdateMode.OnPropertyChanged)

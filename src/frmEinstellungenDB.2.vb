@@ -200,6 +200,11 @@ Partial Public Class frmEinstellungenDB
         'Init sonstiges
         cb_withouttime.DataBindings.Add("Checked", tmpEinstellungen, "BuchungOhneZeit", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged)
         cb_allowmultilt.DataBindings.Add("Checked", tmpEinstellungen, "BuchungAllowMultiLT", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged)
+        ' Mono binds a grid anew once its handle is made, which a hidden page does only when it is
+        ' shown; headers and column states set before would be lost, so the handles come first.
+        For Each grid As DataGridView In {grdTrashTauschpartner, grdTrashLadungstraeger, grdGroupTP, grdGroupLT}
+            Dim handle As IntPtr = grid.Handle
+        Next
         grdTrash_Fill()
 
         tb_nextnum.DataBindings.Add("Text", tmpEinstellungen, "AutonumberNextNum", True, DataSourceUpdateMode.OnPropertyChanged)
@@ -236,6 +241,12 @@ Partial Public Class frmEinstellungenDB
                 cb_numfield.SelectedItem = cb_numfield.Items(i)
             End If
         Next
+        ' The binding selects by reference, so it is handed the matching item itself.
+        tmpEinstellungen.AutonumberField = cb_numfield.SelectedItem
+    End Sub
+
+    Private Sub cb_numfield_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cb_numfield.SelectionChangeCommitted
+        tmpEinstellungen.AutonumberField = cb_numfield.SelectedItem
     End Sub
 
 End Class

@@ -383,6 +383,7 @@ Partial Public Class frmMain
 
         MessageBox.Show(ml.getML("message036"), My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
+        dlgDBopen.FileName = ""
         dlgDBopen.DefaultExt = ".mdb"
         dlgDBopen.Filter = "Access DB (*.mdb)|*.mdb"
         dlgDBopen.AddExtension = True

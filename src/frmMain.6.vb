@@ -61,7 +61,7 @@ Partial Public Class frmMain
       Database.AnfangsbestandKill(mainkey, ltkey)
     Else
 
-      anfang_ist_alt = grdKontoSumme.Item(grdKontoSumme.Columns("saldo").Index, e.RowIndex).Value
+      anfang_ist_alt = grdKontoSumme.Item(grdKontoSumme.Columns("Saldo").Index, e.RowIndex).Value
 
       ' The stored opening balance is the typed stock minus the current saldo: typing 120 against
       ' a saldo of 100 stores 20.

@@ -137,8 +137,10 @@ Partial Public Class frmMain
         Dim text As String = GetLicenceInfo(Licence).Replace(vbNewLine, "  ").Trim
         Dim width As Integer = CInt(e.Graphics.MeasureString(text, ss_register.Font).Width)
         LicenceTextPos = (LicenceTextPos + 2) Mod (ss_register.Width + width)
+        Dim state As Drawing2D.GraphicsState = e.Graphics.Save()
         e.Graphics.SetClip(New Rectangle(0, 0, ss_register.Width, ss_register.Height))
         e.Graphics.DrawString(text, ss_register.Font, Brushes.Black, ss_register.Width - LicenceTextPos, 2)
+        e.Graphics.Restore(state)
     End Sub
 
     Private Sub mnuSetupToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles mnuSetupToolStripMenuItem.Click
@@ -275,6 +277,10 @@ Partial Public Class frmMain
         If grdKonto.Rows(e.RowIndex).Cells(grdKonto.Columns("lock").Index).Value = 1 Then
             e.Graphics.DrawImage(My.Resources.lock, 15, e.RowBounds.Y + 2)
         End If
+    End Sub
+
+    Private Sub grdKonto_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles grdKonto.CellFormatting
+        If grdKonto.Columns(e.ColumnIndex).Name = "zeit" AndAlso IsNumeric(e.Value) Then e.Value = GetDateFromTimestamp(e.Value)
     End Sub
 
     Private Sub cb_abdatum_CheckedChanged(sender As Object, e As EventArgs) Handles cb_abdatum.CheckedChanged, cb_bisdatum.CheckedChanged

@@ -94,6 +94,7 @@ Public Class AccountTests
         form.RefreshAllGrids(other.key)
         Assert.Equal(5, Saldo(form.grdKontoSumme))                  ' 10 - 3 - 2
         Assert.Equal(3, form.grdKonto.Rows.Count)
+        Assert.Equal(New Date(2026, 1, 10).ToString(), form.grdKonto.Rows(0).Cells("zeit").FormattedValue)
 
         form.cb_abdatum.Checked = True
         form.dtpabdatum.Value = New Date(2026, 2, 1)
@@ -111,7 +112,12 @@ Public Class AccountTests
         Assert.Equal(8, Saldo(form.grdKontoSumme))
         form.cbfilterstate.Checked = False
 
-        Assert.True(Database.AnfangsbestandSet(main.key, euro.key, 20))
+        ' the stock typed into the sum grid is stored as the opening balance that makes it up
+        form.grdTauschpartner.SelectAll()
+        form.grdKontoSumme.CurrentCell = form.grdKontoSumme.Rows(0).Cells("Bestand")
+        form.grdKontoSumme.EditingControl.Text = "25"
+        form.grdKontoSumme.EndEdit()
+        Assert.Equal(20, Count("SELECT value FROM bestand"))
         form.RefreshAllGrids()
         form.grdTauschpartner.SelectAll()
         Assert.Equal(25, CInt(form.grdKontoSumme.Rows(0).Cells("Bestand").Value))
@@ -138,6 +144,7 @@ Public Class AccountTests
                    Dim buchung As frmBuchung = dialog
                    shown.Add(dialog.Name)
                    buchung.cbnewlt.SelectedIndex = 1
+                   buchung.dtpdatum.Value = New Date(2024, 3, 10)
                    buchung.buchung.bewegungen(0).tp1_lt = 7
                    buchung.btnok.PerformClick()
                End Sub)
@@ -147,6 +154,7 @@ Public Class AccountTests
         Assert.Equal(GVDEMOMaxTranscations + 1, Count("SELECT COUNT(*) FROM bewegungen_kopf"))
         Assert.Equal(7, Count("SELECT tp1_lt FROM bewegungen WHERE bewegungen_kopf_key = (SELECT max(key) FROM bewegungen_kopf)"))
         Assert.Equal(main, Count("SELECT tp1_key FROM bewegungen_kopf WHERE key = (SELECT max(key) FROM bewegungen_kopf)"))
+        Assert.Equal(New Date(2024, 3, 10), GetDateFromTimestamp(Count("SELECT zeit FROM bewegungen_kopf WHERE key = (SELECT max(key) FROM bewegungen_kopf)")).Date)
     End Sub
 
     <Fact>

@@ -64,6 +64,11 @@ Public Class LanguageTests
         Assert.Equal({ml.getML("message025"), ml.getML("message042"), ml.getML("message011")}, Messages)
         Assert.False(Licence.Valid)
         Assert.Equal("DEMO-Version", GetLicenceInfo(Licence))
+        ' the licence text is clipped to its field; the status items painted after it keep their own clip
+        Using bitmap As New Drawing.Bitmap(100, 20), g As Drawing.Graphics = Drawing.Graphics.FromImage(bitmap)
+            GetType(ToolStripItem).GetMethod("OnPaint", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.ss_register, {New PaintEventArgs(g, New Drawing.Rectangle(0, 0, 100, 20))})
+            Assert.True(g.Clip.IsInfinite(g))
+        End Using
         Assert.Equal("", Global.Palettenkonto_v3.My.MySettings.Default.Licence)
     End Sub
 

@@ -105,7 +105,21 @@ Public Class SetupTests
 
         Assert.True(Database.killRecord("tauschpartner", New List(Of Integer) From {b.key}, True))
         Assert.False(Database.CheckIfTPkeyExists(b.key))
-        Assert.True(Database.killRecord("tauschpartner", New List(Of Integer) From {b.key}, False))
+        ' restored from the trash page of the setup, which shows the partner without its key
+        MainForm.SetDbStatus(True)
+        Dim header As String = "", keyShown As Boolean = True
+        Answer(Sub(dialog)
+                   Dim setup As frmEinstellungenDB = dialog
+                   setup.SetupListFromTabControl1.SelectItem("_setupTrash")
+                   header = setup.grdTrashTauschpartner.Columns("kurzbez").HeaderText
+                   keyShown = setup.grdTrashTauschpartner.Columns("key").Visible
+                   setup.grdTrashTauschpartner.Rows(0).Selected = True
+                   setup.btnunTrash.PerformClick()
+                   setup.btnok.PerformClick()
+               End Sub)
+        MainForm.MnudbsetupToolStripMenuItem1.PerformClick()
+        Assert.Equal(ml.getML("grdTPColumnKurzbez"), header)
+        Assert.False(keyShown)
         Assert.True(Database.CheckIfTPkeyExists(b.key))
 
         Assert.True(Database.killTauschpartner(New List(Of Integer) From {b.key}))
@@ -125,9 +139,20 @@ Public Class SetupTests
         form.SetDbStatus(True)
         Dim main As clsTauschpartner = NewTauschpartner("MAIN")
         Dim other As clsTauschpartner = NewTauschpartner("OTHER")
-        Database.SystemSet("AutonumField", "belegnr")
+        Database.SystemSet("AutonumField", "text")
         Database.SystemSet("AutonumMask", "R-####")
         Database.SystemSet("AutonumNextNum", "42")
+        Dim shown As String = ""
+        Answer(Sub(dialog)
+                   Dim setup As frmEinstellungenDB = dialog
+                   shown = setup.cb_numfield.Text
+                   setup.cb_numfield.SelectedIndex = setup.cb_numfield.FindStringExact(ml.getML("belegnr"))
+                   ' as a choice of the user in the list commits it
+                   GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(setup.cb_numfield, {EventArgs.Empty})
+                   setup.btnok.PerformClick()
+               End Sub)
+        form.MnudbsetupToolStripMenuItem1.PerformClick()
+        Assert.Equal(ml.getML("text"), shown)
         Database.mainkey = main.key
         form.RefreshAllGrids(other.key)
 
@@ -139,6 +164,20 @@ Public Class SetupTests
         form.btntransact.PerformClick()
         Assert.Equal("R-0042", belegnr)
         Assert.Equal("43", Database.SystemGet("AutonumNextNum"))
+    End Sub
+
+    <Fact>
+    Public Sub CancelledImportFromV2LeavesTheDatabaseAlone()
+        Dim file As String = ConnectNewSQLite()
+        Dim form As frmMain = MainForm()
+        form.SetDbStatus(True)
+        Dim db As clsDatenbank = Database
+        form.dlgDBopen.FileName = file   ' as the connect dialog leaves it
+        Messages.Clear()
+        Answer(Reply(DialogResult.OK), Reply(DialogResult.Cancel))
+        form.Mnudbtoolimportfromv2ToolStripMenuItem.PerformClick()
+        Assert.Equal({ml.getML("message036")}, Messages)
+        Assert.Same(db, Database)
     End Sub
 
     <Fact>
