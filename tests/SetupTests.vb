@@ -167,17 +167,16 @@ Public Class SetupTests
     End Sub
 
     <Fact>
-    Public Sub CancelledImportFromV2LeavesTheDatabaseAlone()
+    Public Sub CancelledImportFromV2CreatesNoDatabase()
         Dim file As String = ConnectNewSQLite()
         Dim form As frmMain = MainForm()
-        form.SetDbStatus(True)
-        Dim db As clsDatenbank = Database
+        form.SetDbStatus(False)
         form.dlgDBopen.FileName = file   ' as the connect dialog leaves it
         Messages.Clear()
         Answer(Reply(DialogResult.OK), Reply(DialogResult.Cancel))
         form.Mnudbtoolimportfromv2ToolStripMenuItem.PerformClick()
         Assert.Equal({ml.getML("message036")}, Messages)
-        Assert.Same(db, Database)
+        Assert.Null(Database)
     End Sub
 
     <Fact>
