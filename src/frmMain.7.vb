@@ -29,7 +29,6 @@ Partial Public Class frmMain
             tmrDBcheck.Enabled = False
             If Not IsNothing(Database) Then
                 Database.ConnectionKill(Database.ClientID)
-                RemoveHandler Database.DBContentChange, AddressOf RefreshAllGrids
                 Database = Nothing
             End If
             DBBenutzer = Nothing
