@@ -33,9 +33,9 @@ Public Class MultiLanguage
 
         Dim lines() As String
         If sFile = "" Then
-            lines = System.IO.File.ReadAllLines(gLangFile, System.Text.Encoding.UTF7)
+            lines = System.IO.File.ReadAllLines(gLangFile, System.Text.Encoding.UTF8)
         Else
-            lines = System.IO.File.ReadAllLines(sFile, System.Text.Encoding.UTF7)
+            lines = System.IO.File.ReadAllLines(sFile, System.Text.Encoding.UTF8)
         End If
        
         Return lines(0)
@@ -57,7 +57,7 @@ Public Class MultiLanguage
         End If
 
         Dim lines() As String
-        lines = System.IO.File.ReadAllLines(sFile, System.Text.Encoding.UTF7)
+        lines = System.IO.File.ReadAllLines(sFile, System.Text.Encoding.UTF8)
 
         Dim i As Integer
         For i = 0 To UBound(lines)
@@ -130,7 +130,8 @@ Public Class MultiLanguage
 
             Dim y As Integer
             For y = 1 To UBound(lines)
-                If lines(y).StartsWith(";[" & gLang) Then
+                ' The whole name must match, as getLangs reads it, not only its beginning.
+                If lines(y).StartsWith(";[") AndAlso Split(lines(y).Substring(2), "//")(0) = gLang Then
                     lineStart = y
                 End If
             Next
@@ -472,7 +473,7 @@ Public Class MultiLanguage
                     Dim nameparts() As String
                     nameparts = ctrl.Name.ToString.Split("_")
                     Dim ns As String = Init.ml.getML((nameparts(0)).Substring(3))
-                    ns = IIf(ns = "Error4", "", ns)
+                    ns = IIf(ns.StartsWith("Text not found"), "", ns)
 
                     Dim FuckVS As New ToolTip
                     FuckVS.SetToolTip(ctrl, ns)
@@ -490,7 +491,7 @@ Public Class MultiLanguage
                     ' Drops the first two characters of the name. Example: "cbActive" uses
                     ' "Active".
                     Dim ns As String = Init.ml.getML((ctrl.Name.ToString).Substring(2))
-                    ns = IIf(ns = "Error4", "", ns)
+                    ns = IIf(ns.StartsWith("Text not found"), "", ns)
 
                     Dim FuckVS As New ToolTip
                     FuckVS.SetToolTip(ctrl, ns)
@@ -506,7 +507,7 @@ Public Class MultiLanguage
                     ctrl.Text = "」"
 
                     Dim ns As String = Init.ml.getML((ctrl.Name.ToString).Substring(2))
-                    ns = IIf(ns = "Error4", "", ns)
+                    ns = IIf(ns.StartsWith("Text not found"), "", ns)
 
                     Dim FuckVS As New ToolTip
                     FuckVS.SetToolTip(ctrl, ns)

@@ -309,7 +309,7 @@ Public Class clsBuchung
 
             ' ikopf_key is passed here, and the lines below are saved with ikopf_key as it stands
             ' after this call.
-            Database.DBSpecial.ExecuteNonQuery(sl, ikopf_key, False, False)
+            If Not Database.DBSpecial.ExecuteNonQuery(sl, ikopf_key, False, False) Then Return False
 
             Return True
         Catch
@@ -323,6 +323,8 @@ Public Class clsBuchung
 
         Try
             Dim sl As String
+            ' -1 leaves the key unread; an insert sets it to 0 to read the new line's key back.
+            Dim new_key As Integer = -1
             If bewegungen.bewegung_key <> 0 Then
                 ' A stored line whose two quantities are both 0 is deleted rather than updated.
                 If bewegungen.tp1_lt = 0 And bewegungen.tp2_lt = 0 Then
@@ -351,6 +353,7 @@ Public Class clsBuchung
                     ' skipped below.
                     sl = ""
                 Else
+                    new_key = 0
                     sl = "INSERT INTO bewegungen " & _
                        "(bewegungen_kopf_key, lt_key, tp1_lt, tp1_lt_multi, tp2_lt, tp2_lt_multi, bemerkung) " & _
                        "VALUES (" & kopf_key & ", " & _
@@ -365,10 +368,12 @@ Public Class clsBuchung
 
             End If
 
-            ' The new line's key is not read back. bewegung_key stays 0 after an insert.
+            ' The new line's key is read back, so a later save updates the line instead of
+            ' inserting it again.
             If sl <> "" Then
                 'Datenbankaktion ausführen
-                Database.DBSpecial.ExecuteNonQuery(sl, -1, False, False)
+                If Not Database.DBSpecial.ExecuteNonQuery(sl, new_key, False, False) Then Return False
+                If new_key > 0 Then bewegungen.bewegung_key = new_key
             End If
 
             Return True

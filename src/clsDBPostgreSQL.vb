@@ -102,6 +102,7 @@ Public Class clsDBPostgreSQL
         Catch
             strError = Err.Description & vbNewLine
             Err.Clear()
+            DBConnection.Close()
             Return strError
         End Try
 
@@ -143,10 +144,13 @@ Public Class clsDBPostgreSQL
         DBConnection.Open()
         ' The adapter uses its own connection from constring. Callers read the result as
         ' Tables("table"), and errors reach the caller.
-        Using da As New NpgsqlDataAdapter(stm, constring)
-            da.Fill(result, "table")
-        End Using
-        DBConnection.Close()
+        Try
+            Using da As New NpgsqlDataAdapter(stm, constring)
+                da.Fill(result, "table")
+            End Using
+        Finally
+            DBConnection.Close()
+        End Try
         ' PostgreSQL folds unquoted aliases to lower case; the columns get back the case that the
         ' statement gives them ("... as Eingang"), by which the grids look them up.
         For Each column As DataColumn In result.Tables("table").Columns
@@ -158,9 +162,13 @@ Public Class clsDBPostgreSQL
     Public Sub FillDatasetWithDataAdapter(stm As String, ByRef ds As DataSet, tablename As String) Implements IDBSpecial.FillDatasetWithDataAdapter
         DBConnection.Open()
         Dim da As New NpgsqlDataAdapter(stm, constring)
-        da.Fill(ds, tablename)
+        Try
+            da.Fill(ds, tablename)
+        Finally
+            da.Dispose()
+            DBConnection.Close()
+        End Try
         da = Nothing
-        DBConnection.Close()
     End Sub
     Public Function ExecuteNonQuery(ByVal stm As String, Optional ByRef Last_insert_key As Integer = -1, Optional ByVal stayopen As Boolean = False, Optional ByVal isopen As Boolean = False) As Boolean Implements IDBSpecial.ExecuteNonQuery
         'Enthält SQL Statments (ordentliches SQL: mit ; am ende!)
@@ -203,6 +211,7 @@ Public Class clsDBPostgreSQL
             End With
             Return True
         Catch
+            If Not stayopen Then DBConnection.Close()
             Return False
         End Try
     End Function

@@ -113,11 +113,13 @@ Public Class clsDBSQLite
 
         DBConnection.Open()
 
-        Using da As New SQLiteDataAdapter(stm, Me.constring())
-            da.Fill(ds, "table")
-        End Using
-
-        DBConnection.Close()
+        Try
+            Using da As New SQLiteDataAdapter(stm, Me.constring())
+                da.Fill(ds, "table")
+            End Using
+        Finally
+            DBConnection.Close()
+        End Try
 
         Return ds
 
@@ -133,9 +135,13 @@ Public Class clsDBSQLite
         DBConnection.Open()
         Dim da As SQLiteDataAdapter
         da = New SQLiteDataAdapter(stm, Me.constring())
-        da.Fill(ds, tablename)
+        Try
+            da.Fill(ds, tablename)
+        Finally
+            da.Dispose()
+            DBConnection.Close()
+        End Try
         da = Nothing
-        DBConnection.Close()
 
 
     End Sub
@@ -172,6 +178,7 @@ Public Class clsDBSQLite
             End With
             Return True
         Catch
+            If Not stayopen Then DBConnection.Close()
             Return False
         End Try
 

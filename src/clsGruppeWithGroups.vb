@@ -16,9 +16,10 @@ Friend Class clsGruppeWithGroups
         Dim tbl As DataTable
         Dim strSQL As String = ""
 
-        ' The list is cleared first, so calling Load again replaces the elements instead of
-        ' appending them.
+        ' The list and the erased keys are cleared first, so calling Load again replaces the
+        ' elements instead of appending them, and discards removals not yet written.
         Me.Groupelements.Clear()
+        Me.iErasedKeys.Clear()
 
         strSQL = "SELECT key, name FROM groups WHERE type = '" & _
                     Type.ToString & "' ORDER BY name"

@@ -164,7 +164,8 @@ Public Class clsLadungstraeger
             ' Groups
             Me.Groups.LoadElements(Elementtypes.lt, Me.ikey)
 
-            Load = True
+            ' A key with no row is not loaded.
+            Load = tbl.Rows.Count > 0
 
         Catch ex As Exception
             Load = False

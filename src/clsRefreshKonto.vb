@@ -7,22 +7,27 @@ Public Class clsRefreshKonto
     Public ThreadFinish As Boolean
     Public AllDone As Boolean
     Public Sub Fill_Konto()
-        ' An empty statement leaves dt Nothing but still sets ThreadFinish.
-        If stm <> "" Then
-            If Database.DBType = clsDatenbank.DBTypes.SQLite Then
-                With New clsDBSQLite(Database.DBName)
-                    dt = .GetDataset(stm).Tables("table")
-                End With
-            Else
-                With New clsDBPostgreSQL(Database.DBName, Database.DBServer, _
-                                         Database.DBport, Database.DBusername, _
-                                         Database.DBpassword)
-                    dt = .GetDataset(stm).Tables("table")
-                End With
+        ' An empty statement, or a query that throws, leaves dt Nothing but still sets
+        ' ThreadFinish.
+        Try
+            If stm <> "" Then
+                If Database.DBType = clsDatenbank.DBTypes.SQLite Then
+                    With New clsDBSQLite(Database.DBName)
+                        dt = .GetDataset(stm).Tables("table")
+                    End With
+                Else
+                    With New clsDBPostgreSQL(Database.DBName, Database.DBServer, _
+                                             Database.DBport, Database.DBusername, _
+                                             Database.DBpassword)
+                        dt = .GetDataset(stm).Tables("table")
+                    End With
+                End If
             End If
-        End If
-        ' Set only after dt is assigned. If the query throws, it is never set.
-        ThreadFinish = True
+        Catch
+        Finally
+            ' Set only after dt is assigned.
+            ThreadFinish = True
+        End Try
     End Sub
 
     Sub New(ByVal sqlstring As String)

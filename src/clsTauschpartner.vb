@@ -242,9 +242,10 @@ Public Class clsTauschpartner
                 Next
             End If
 
-            ' Relations are reloaded with the real key after the row fields have been read.
+            ' Relations are reloaded with the real key after the row fields have been read. A key
+            ' with no row is not loaded.
             Groups.LoadElements(Allgemein.Elementtypes.tp, ikey)
-            Return True
+            Return dt.Rows.Count > 0
         Catch
             Return False
         End Try

@@ -38,7 +38,7 @@ Public Class frmBenutzerAdd
             ' A same key marks the entry being edited and is skipped, except key 0, so two unsaved
             ' users can still clash. Names compare case-insensitively.
             If ((BenutzerTest.key <> Benutzer.key) Or (BenutzerTest.key = 0 And Benutzer.key = 0)) AndAlso
-                BenutzerTest.benutzername.ToUpper = Benutzer.benutzername.ToUpper Then
+                BenutzerTest.benutzername.Trim.ToUpper = Benutzer.benutzername.Trim.ToUpper Then
                 MessageBox.Show(Init.ml.getML("message008"), My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
@@ -63,7 +63,7 @@ Public Class frmBenutzerAdd
 
         Else
 
-            Benutzer.benutzername = Benutzer.benutzername
+            Benutzer.benutzername = Benutzer.benutzername.Trim
             frmEinstellungenDB.tmpEinstellungen.colBenutzer.Add(Benutzer)
 
         End If

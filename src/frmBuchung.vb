@@ -228,9 +228,8 @@ Public Class frmBuchung
             ' "R-####" becomes "R-0042". A number longer than the run is not cut: 12345 stays
             ' "12345".
             hDigit = Format(NextNum, StrDup(DigitCount, "0"))
-            ' Replace changes every occurrence of this run, not only the one at StartPos. The loop
-            ' ends once no '#' is left.
-            AutonumMask = AutonumMask.Replace(hSearch, hDigit)
+            ' Only the run at StartPos is replaced. The loop ends once no '#' is left.
+            AutonumMask = AutonumMask.Remove(StartPos, hSearch.Length).Insert(StartPos, hDigit)
             AutonumPerformed = True
         End While
 
@@ -357,6 +356,8 @@ Public Class frmBuchung
         cbnewlt.DataSource = Database.DBSpecial.GetDataset(sql).Tables("table")
         cbnewlt.ValueMember = "key"
         cbnewlt.DisplayMember = "kurzbez"
+        ' Nothing stays selected, so choosing the first entry also adds it.
+        cbnewlt.SelectedIndex = -1
         AddHandler cbnewlt.SelectedValueChanged, AddressOf cbnewlt_SelectedValueChanged
     End Sub
 

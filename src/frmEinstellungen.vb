@@ -395,8 +395,8 @@ Public Class frmEinstellungen
 
     Public Sub grdTrash_Fill()
         'Clear grids...
-        grdTrashLadungstraeger.DataSource = vbNull
-        grdTrashTauschpartner.DataSource = vbNull
+        grdTrashLadungstraeger.DataSource = Nothing
+        grdTrashTauschpartner.DataSource = Nothing
         ' Without a database both grids stay empty and no query runs.
         If IsNothing(Database) Then Exit Sub
 

@@ -102,7 +102,9 @@ Partial Public Class frmEinstellungenDB
     End Sub
 
     Private Sub tvBenutzer_AfterCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles tvBenutzer.AfterCheck
-        If NoCheckEvent = True Then Exit Sub
+        ' Only a right node, on the third level, carries a right; a tick on a user or group node
+        ' changes nothing.
+        If NoCheckEvent = True OrElse e.Node.Level <> 2 Then Exit Sub
 
         For Each Benutzer As clsBenutzer In tmpEinstellungen.colBenutzer
 

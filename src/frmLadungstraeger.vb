@@ -58,9 +58,14 @@ Public Class frmLadungstraeger
       If MessageBox.Show(Init.ml.getML("message015"), My.Application.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No _
       Then Exit Sub
 
-      ' Deleting only sets the killed flag and saves through the same Update used by OK.
+      ' Deleting only sets the killed flag and saves through the same Update used by OK. If that
+      ' fails, the dialog stays open and the carrier is not deleted.
       LT.killed = True
-      LT.Update()
+      If Not LT.Update Then
+         LT.killed = False
+         MessageBox.Show(Init.ml.getML("message006"), My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+         Exit Sub
+      End If
 
       Me.Close()
 

@@ -300,9 +300,9 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub btnmakemain_Click(sender As System.Object, e As System.EventArgs) Handles btnmakemain.Click
-        If IsNothing(Database) Then Exit Sub
-        ' Requires a current row in the partner grid. Unlike the double click, this passes the new
-        ' main key on to RefreshAllGrids.
+        If IsNothing(Database) OrElse IsNothing(grdTauschpartner.CurrentRow) Then Exit Sub
+        ' Without a current row in the partner grid nothing happens. Unlike the double click, this
+        ' passes the new main key on to RefreshAllGrids.
         Database.mainkey = CInt(grdTauschpartner.CurrentRow.Cells(grdTauschpartner.Columns("key").Index).Value)
         refresh_mainpartner()
         Call RefreshAllGrids(Database.mainkey, 0, Nothing, 0)
@@ -337,8 +337,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub grdTauschpartner_DoubleClick(sender As System.Object, e As System.EventArgs) Handles grdTauschpartner.DoubleClick
-        If IsNothing(Database) Then Exit Sub
-        ' Requires a current row; the grids are refreshed with key 0 here.
+        If IsNothing(Database) OrElse IsNothing(grdTauschpartner.CurrentRow) Then Exit Sub
+        ' Without a current row nothing happens; the grids are refreshed with key 0 here.
         Database.mainkey = CInt(grdTauschpartner.CurrentRow.Cells(grdTauschpartner.Columns("key").Index).Value)
         refresh_mainpartner()
         Call RefreshAllGrids(0, 0, Nothing, 0)

@@ -470,7 +470,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub grdKontoSumme_CellPainting(sender As Object, e As DataGridViewCellPaintingEventArgs) Handles grdKontoSumme.CellPainting
-        If IsNothing(Database) Then
+        ' Row header cells report column index -1 and keep the default painting.
+        If IsNothing(Database) OrElse e.ColumnIndex < 0 Then
             Exit Sub
         End If
 

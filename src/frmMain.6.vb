@@ -42,7 +42,7 @@ Partial Public Class frmMain
       If value.Contains(".") Then NewValue = True
       If value.Contains(",") Then NewValue = True
 
-      If Not IsNumeric(value) Then
+      If Not IsNumeric(value) OrElse Math.Abs(CDbl(value)) > Integer.MaxValue Then
         NewValue = True
       End If
     End If

@@ -26,6 +26,7 @@ Public Class frmProgressbar
 
     ' Bar width scales to the box: 50 of 200 on 284 pixels fills 71. MaxValue must not be zero.
     g.FillRectangle(Brushes.Blue, 0, 0, (Value * (pic_Progress.Width / MaxValue)), pic_Progress.Height)
+    g.Dispose()
 
     ' Lets a click on the close button run FormClosed, which sets auto_close.
     System.Windows.Forms.Application.DoEvents()

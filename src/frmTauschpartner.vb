@@ -98,7 +98,12 @@ Public Class frmTauschpartner
 
         TP.killed = True
 
-        TP.Update()
+        ' On failure the form stays open, the partner is not deleted and the main keys stay.
+        If Not TP.Update Then
+            TP.killed = False
+            MessageBox.Show(ml.getML("message007"), My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
 
         If TP.key = Database.standardmainkey Then Database.standardmainkey = 0
         If TP.key = Database.mainkey Then Database.mainkey = 0

@@ -115,14 +115,23 @@ Public Class frmUserlist
         Me.Close()
     End Sub
     Private Sub frmUserlist_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' Without a database no list was made.
+        If IsNothing(Userlist) Then Exit Sub
+
         If CloseWithOk Then
             ' A row that was added but never edited has changed = False and is not written.
             If Userlist.DataChanged Then
                 Me.Cursor = Cursors.WaitCursor
 
-                Userlist.WriteToDB()
+                Dim Written As Boolean = Userlist.WriteToDB()
 
                 Me.Cursor = Cursors.Arrow
+                ' A failed save is reported and the dialog stays open with the edits.
+                If Not Written Then
+                    MessageBox.Show(ml.getML("message000", Me.Text), My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    e.Cancel = True
+                    Exit Sub
+                End If
             End If
         Else
             If Userlist.DataChanged Then
@@ -210,7 +219,7 @@ Public Class clsUserlist
             ' statement and returns False.
             For Each Key As Object In iErasedKeys
                 sSQL = "DELETE FROM userlist WHERE key = " & Key
-                Database.DBSpecial.ExecuteNonQuery(sSQL, -1, False, False)
+                If Not Database.DBSpecial.ExecuteNonQuery(sSQL, -1, False, False) Then Return False
             Next
 
             For Each Item As clsUserlistData In Me.Data
@@ -225,7 +234,7 @@ Public Class clsUserlist
                         sSQL = "INSERT INTO userlist (userfield_number, value) VALUES (" & iUserfieldNo & ", '" & SQLConform(Item.value) & "')"
                     End If
 
-                    Database.DBSpecial.ExecuteNonQuery(sSQL, -1, False, False)
+                    If Not Database.DBSpecial.ExecuteNonQuery(sSQL, -1, False, False) Then Return False
                 End If
             Next
 

@@ -517,11 +517,11 @@ Module mdlDatenbank
                     Dim _s() As String = Split(_SQL, "|")
                     If Database.DBType = clsDatenbank.DBTypes.SQLite Then
                         If Not Database.DBSpecial.ExecuteNonQuery("UPDATE sqlite_sequence SET seq=" & CLng(_s(3)) & " WHERE name='" & _s(1) & "';", , True, True) Then
-                            Return False
+                            Return RestoreFailed(_sr, Form)
                         End If
                     ElseIf Database.DBType = clsDatenbank.DBTypes.PostgreSQL Then
                         If Not Database.DBSpecial.ExecuteNonQuery("ALTER SEQUENCE " & _s(1) & "_" & _s(2) & "_seq RESTART WITH " & CLng(_s(3)) + 1 & ";", , True, True) Then
-                            Return False
+                            Return RestoreFailed(_sr, Form)
                         End If
                     End If
                 ElseIf Not _SQL.StartsWith("--") Then
@@ -529,7 +529,7 @@ Module mdlDatenbank
                         _SQL = _SQL.Replace("%**vbcrlf**%", vbCrLf)
                     End If
                     If Not Database.DBSpecial.ExecuteNonQuery(_SQL, , True, True) Then
-                        Return False
+                        Return RestoreFailed(_sr, Form)
                     End If
                 End If
             End If
@@ -544,6 +544,17 @@ Module mdlDatenbank
 
         frmProgressbar.FillProgress(100, 100, ml.getML("restoreprocess") & " 100", Form)
         Return True
+    End Function
+
+    ''' <summary>
+    ''' Ends a restore whose statement failed: the backup file is closed, the open transaction
+    ''' rolled back and the progress window closed, so the form is enabled again.
+    ''' </summary>
+    Private Function RestoreFailed(_sr As IO.StreamReader, Form As Form) As Boolean
+        _sr.Close()
+        Database.DBSpecial.ExecuteNonQuery("ROLLBACK TRANSACTION", , False, True)
+        frmProgressbar.FillProgress(100, 100, ml.getML("restoreprocess"), Form)
+        Return False
     End Function
 
 End Module

@@ -40,11 +40,14 @@ Public Class AccountTests
         lt.Load(form.grdLadungstraeger.Rows(0).Cells("key").Value)
         Assert.Equal("LT1", lt.kurzbez)
         Assert.Equal(GVDEMOMaxTP, form.grdTauschpartner.Rows.Count)
+        ' a key with no row is not loaded
+        Assert.False(lt.Load(9999))
+        Assert.False(New clsTauschpartner().Load(9999))
     End Sub
 
     <Fact>
     Public Sub BookingWithTwoLinesIsSavedLoadedAndChanged()
-        ConnectNewSQLite()
+        Dim file As String = ConnectNewSQLite()
         DBBenutzer = New clsBenutzer(0, "Tester", "")
         Dim a As clsTauschpartner = NewTauschpartner("A")
         Dim b As clsTauschpartner = NewTauschpartner("B")
@@ -56,6 +59,11 @@ Public Class AccountTests
         buchung.AddBewegung(0, euro.key, 10, 1, 4, 1, "Tausch")
         buchung.AddBewegung(0, gitter.key, 0, 1, 3, 2, "")
         Assert.True(buchung.UpdateComplete())
+        ' saved again, the new lines are updated, not inserted once more
+        Assert.True(buchung.UpdateComplete())
+        Assert.Equal(2, Count("SELECT COUNT(*) FROM bewegungen"))
+        ' a save that the database refuses is reported
+        WithoutDatabaseFile(file, Sub() Assert.False(buchung.UpdateComplete()))
 
         Dim geladen As New clsBuchung
         Assert.True(geladen.Load(buchung.kopf_key))
@@ -83,6 +91,9 @@ Public Class AccountTests
         ConnectNewSQLite()
         Dim form As frmMain = MainForm()
         form.SetDbStatus(True)
+        ' with no partner in the grid, the pin makes no main partner
+        form.btnmakemain.PerformClick()
+        Assert.Equal(0, Database.mainkey)
         Dim main As clsTauschpartner = NewTauschpartner("MAIN")
         Dim other As clsTauschpartner = NewTauschpartner("OTHER")
         Dim euro As clsLadungstraeger = NewLadungstraeger("EURO")
@@ -95,6 +106,10 @@ Public Class AccountTests
         Assert.Equal(5, Saldo(form.grdKontoSumme))                  ' 10 - 3 - 2
         Assert.Equal(3, form.grdKonto.Rows.Count)
         Assert.Equal(New Date(2026, 1, 10).ToString(), form.grdKonto.Rows(0).Cells("zeit").FormattedValue)
+        ' a query that fails on the worker thread still lets the sheet finish
+        Dim konto As New clsRefreshKonto("SELECT nokey FROM bewegungen")
+        konto.Fill_Konto()
+        Assert.True(konto.ThreadFinish)
 
         form.cb_abdatum.Checked = True
         form.dtpabdatum.Value = New Date(2026, 2, 1)
@@ -143,9 +158,11 @@ Public Class AccountTests
                Sub(dialog)
                    Dim buchung As frmBuchung = dialog
                    shown.Add(dialog.Name)
-                   buchung.cbnewlt.SelectedIndex = 1
+                   buchung.cbnewlt.SelectedIndex = 0
                    buchung.dtpdatum.Value = New Date(2024, 3, 10)
-                   buchung.buchung.bewegungen(0).tp1_lt = 7
+                   For Each bewegung As clsBewegungen In buchung.buchung.bewegungen
+                       bewegung.tp1_lt = 7
+                   Next
                    buchung.btnok.PerformClick()
                End Sub)
         form.btntransact.PerformClick()
@@ -159,7 +176,7 @@ Public Class AccountTests
 
     <Fact>
     Public Sub LockedRecordIsRefusedToASecondEdit()
-        ConnectNewSQLite()
+        Dim file As String = ConnectNewSQLite()
         Dim form As frmMain = MainForm()
         form.SetDbStatus(True)
         Dim tp As clsTauschpartner = NewTauschpartner("A")
@@ -175,6 +192,21 @@ Public Class AccountTests
         Dim zweiter As New clsTauschpartner
         zweiter.Load(tp.key)
         Assert.False(zweiter.lock)
+
+        ' a delete that the database refuses keeps the partner and the main partner
+        Database.mainkey = tp.key
+        Dim stillOpen As Boolean = False
+        Messages.Clear()
+        Answer(Sub(dialog)
+                   WithoutDatabaseFile(file, Sub() CType(dialog, frmTauschpartner).btnkill.PerformClick())
+                   stillOpen = dialog.Visible
+                   CType(dialog, frmTauschpartner).btnexit.PerformClick()
+               End Sub, Reply(DialogResult.Yes), Reply(DialogResult.OK))
+        form.EditToolStripMenuItem.PerformClick()
+        Assert.Equal({ml.getML("message014"), ml.getML("message007")}, Messages)
+        Assert.True(stillOpen)
+        Assert.Equal(tp.key, Database.mainkey)
+        Assert.True(Database.CheckIfTPkeyExists(tp.key))
     End Sub
 
     Private Function Saldo(grid As DataGridView) As Integer

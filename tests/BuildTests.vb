@@ -15,6 +15,12 @@ Public Class BuildTests
         Dim before As Integer = Count("SELECT value FROM tablechanges WHERE tablename = 'tauschpartner'")
         NewTauschpartner("A")
         Assert.Equal(before + 1, Count("SELECT value FROM tablechanges WHERE tablename = 'tauschpartner'"))
+
+        ' a statement that fails leaves the connection to the next one
+        Assert.False(Database.DBSpecial.ExecuteNonQuery("INSERT INTO system (key, value) VALUES ('version', '0')"))
+        Assert.ThrowsAny(Of Exception)(Sub() Database.DBSpecial.GetDataset("SELECT nokey FROM system"))
+        Assert.ThrowsAny(Of Exception)(Sub() Database.DBSpecial.FillDatasetWithDataAdapter("SELECT nokey FROM system", New DataSet, "system"))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM tauschpartner"))
     End Sub
 
     <Fact>

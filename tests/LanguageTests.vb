@@ -29,6 +29,14 @@ Public Class LanguageTests
         Assert.Equal("Error", ml.getML("message034", "2.0.0.0"))
         Assert.Equal("Text not found 'nokey'", ml.getML("nokey"))
         Assert.Equal({"Deutsch", "English"}, ml.getLangs(ml.gLangFile))
+
+        ' names with letters beyond ASCII, and one that begins another
+        Dim file As String = Path.Combine(Path.GetTempPath(), "pkt3test_Language.txt")
+        IO.File.WriteAllLines(file, {"Français", ";[Français", "abdatum=dès", "];", ";[Français+Suisse", "abdatum=à partir de", "];"})
+        Dim lang As New MultiLanguage
+        lang.setFile(file, True)
+        Assert.Equal({"Français", "Français+Suisse"}, lang.getLangs(file))
+        Assert.Equal("dès", lang.getML("abdatum"))
     End Sub
 
     <Fact>

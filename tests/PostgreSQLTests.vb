@@ -29,6 +29,11 @@ Public Class PostgreSQLTests
         Assert.Equal(1, CInt(a.key))
         Assert.Equal(2, CInt(b.key))
         Assert.Equal(2, Count("SELECT value FROM tablechanges WHERE tablename = 'tauschpartner'"))
+        ' a statement that fails leaves the connection to the next one
+        Assert.False(Database.DBSpecial.ExecuteNonQuery("INSERT INTO system (key, value) VALUES ('version', '0')"))
+        Assert.ThrowsAny(Of Exception)(Sub() Database.DBSpecial.GetDataset("SELECT nokey FROM system"))
+        Assert.ThrowsAny(Of Exception)(Sub() Database.DBSpecial.FillDatasetWithDataAdapter("SELECT nokey FROM system", New DataSet, "system"))
+        Assert.Equal(2, Count("SELECT COUNT(*) FROM tauschpartner"))
 
         Dim buchung As clsBuchung = Book(a.key, b.key, NewLadungstraeger("EURO").key, 5, 0, Now)
         Assert.Equal(1, buchung.kopf_key)

@@ -25,6 +25,15 @@ Public Class SetupTests
         Assert.True(loaded.Rechtgruppe.rightGroupTransaction.rightEditKill)
         Assert.Equal(GenerateRightString(loaded), GenerateRightString(New clsBenutzer(0, "", "", GetRightsFromString(GenerateRightString(loaded)))))
 
+        ' the rights tree: a tick on a user or group node changes no right, a tick on a right does
+        Dim setup As New frmEinstellungenDB
+        setup.Show()
+        setup.tvBenutzer.Nodes(0).Checked = True
+        setup.tvBenutzer.Nodes(0).Nodes("rightGroupTauschpartner").Checked = True
+        setup.tvBenutzer.Nodes(0).Nodes("rightGroupTauschpartner").Nodes("rightCreate").Checked = True
+        Assert.True(setup.tmpEinstellungen.colBenutzer.Single.Rechtgruppe.rightGroupTauschpartner.rightCreate)
+        setup.Dispose()
+
         Database.SystemSet("benutzersteuerung", "1")
         MainForm.SetDbStatus(False)
         Messages.Clear()
@@ -55,7 +64,7 @@ Public Class SetupTests
 
     <Fact>
     Public Sub DatabaseSettingsAreSavedAndLoaded()
-        ConnectNewSQLite()
+        Dim file As String = ConnectNewSQLite()
         Dim settings As New clsEinstellungenDB
         settings.Load()
         settings.userfield_name(2) = "Fahrer"
@@ -70,6 +79,7 @@ Public Class SetupTests
 
         Dim liste As New clsUserlist(2)
         liste.AddData(New clsUserlistData With {.value = "Meier", .changed = True})
+        WithoutDatabaseFile(file, Sub() Assert.False(liste.WriteToDB()))
         Assert.True(liste.WriteToDB())
 
         Dim loaded As New clsEinstellungenDB
@@ -164,6 +174,14 @@ Public Class SetupTests
         form.btntransact.PerformClick()
         Assert.Equal("R-0042", belegnr)
         Assert.Equal("43", Database.SystemGet("AutonumNextNum"))
+
+        Database.SystemSet("AutonumMask", "#/###")
+        Answer(Sub(dialog)
+                   belegnr = CType(dialog, frmBuchung).tbbelegnr.Text
+                   CType(dialog, frmBuchung).btnexit.PerformClick()
+               End Sub)
+        form.btntransact.PerformClick()
+        Assert.Equal("43/043", belegnr)
     End Sub
 
     <Fact>
@@ -200,7 +218,16 @@ Public Class SetupTests
 
         Dim neu As New clsGruppeWithGroups(Elementtypes.tp)
         Assert.Equal("Nord", neu.Groupelements.Single.name)
+        ' a reload discards a removal that was not saved
         neu.RemoveData(neu.Groupelements.Single)
+        neu.Load(Elementtypes.tp)
+        neu.Add("Sued")
+        neu.Groupelements.Last.changed = True
+        neu.WriteToDB()
+        Assert.Equal(2, Count("SELECT COUNT(*) FROM groups"))
+
+        neu = New clsGruppeWithGroups(Elementtypes.tp)
+        neu.RemoveData(neu.Groupelements.First(Function(g) g.name = "Nord"))
         neu.WriteToDB()
         clsGrouprelationBase.CleanGarbageInDB()
         Assert.Equal(0, Count("SELECT COUNT(*) FROM grouprelations"))
@@ -226,6 +253,16 @@ Public Class SetupTests
         Assert.Equal("Fahrer's", Database.SystemGet("userfield1_name"))
         Assert.Equal("geheim1", BenutzerLoadAll.Single.kennwort)
         Assert.Equal(Count("SELECT max(key) FROM tauschpartner") + 1, CInt(NewTauschpartner("NEU").key))
+
+        ' a backup file cut off in a line restores nothing and leaves the database usable
+        Dim lines As String() = IO.File.ReadAllLines(file)
+        Dim cut As Integer = Array.FindIndex(lines, Function(l) l.StartsWith("INSERT INTO tauschpartner"))
+        lines(cut) = lines(cut).Substring(0, lines(cut).Length \ 2)
+        IO.File.WriteAllLines(file, lines)
+        ConnectNewSQLite()
+        Assert.False(RestoreDatabase(file, form))
+        Assert.Equal(0, Count("SELECT COUNT(*) FROM tauschpartner"))
+        Assert.True(form.Enabled)
     End Sub
 
     <Fact>

@@ -30,6 +30,17 @@ Module TestDatabase
         Return file
     End Function
 
+    ''' <summary>Runs the action while the SQLite file is out of reach, as when its share drops.</summary>
+    Sub WithoutDatabaseFile(file As String, action As Action)
+        IO.File.Move(file, file & ".away")
+        Try
+            action()
+        Finally
+            IO.File.Delete(file)
+            IO.File.Move(file & ".away", file)
+        End Try
+    End Sub
+
     Function Count(sql As String) As Integer
         Return CInt(Database.DBSpecial.GetDataset(sql).Tables("table").Rows(0).Item(0))
     End Function
