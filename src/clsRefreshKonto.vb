@@ -25,7 +25,7 @@ Public Class clsRefreshKonto
             End If
         Catch
         Finally
-            ' Set only after dt is assigned.
+            ' Set after dt is assigned, and also when the query threw.
             ThreadFinish = True
         End Try
     End Sub

@@ -167,19 +167,18 @@ Public Class SetupTests
         form.RefreshAllGrids(other.key)
 
         Dim belegnr As String = ""
-        Answer(Sub(dialog)
-                   belegnr = CType(dialog, frmBuchung).tbbelegnr.Text
-                   CType(dialog, frmBuchung).btnexit.PerformClick()
-               End Sub)
+        Dim takeBelegnr As Action(Of Form) = Sub(dialog)
+                                                 belegnr = CType(dialog, frmBuchung).tbbelegnr.Text
+                                                 CType(dialog, frmBuchung).btnexit.PerformClick()
+                                             End Sub
+        Answer(takeBelegnr)
         form.btntransact.PerformClick()
         Assert.Equal("R-0042", belegnr)
         Assert.Equal("43", Database.SystemGet("AutonumNextNum"))
 
+        ' a shorter run of hash signs before a longer one
         Database.SystemSet("AutonumMask", "#/###")
-        Answer(Sub(dialog)
-                   belegnr = CType(dialog, frmBuchung).tbbelegnr.Text
-                   CType(dialog, frmBuchung).btnexit.PerformClick()
-               End Sub)
+        Answer(takeBelegnr)
         form.btntransact.PerformClick()
         Assert.Equal("43/043", belegnr)
     End Sub
