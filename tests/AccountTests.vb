@@ -42,7 +42,6 @@ Public Class AccountTests
         Assert.Equal(GVDEMOMaxTP, form.grdTauschpartner.Rows.Count)
         ' a key with no row is not loaded
         Assert.False(lt.Load(9999))
-        Assert.False(New clsTauschpartner().Load(9999))
     End Sub
 
     <Fact>

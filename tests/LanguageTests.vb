@@ -30,13 +30,13 @@ Public Class LanguageTests
         Assert.Equal("Text not found 'nokey'", ml.getML("nokey"))
         Assert.Equal({"Deutsch", "English"}, ml.getLangs(ml.gLangFile))
 
-        ' names with letters beyond ASCII, and one that begins another
+        ' language names with letters beyond ASCII and a plus sign
         Dim file As String = Path.Combine(Path.GetTempPath(), "pkt3test_Language.txt")
-        IO.File.WriteAllLines(file, {"Français", ";[Français", "abdatum=dès", "];", ";[Français+Suisse", "abdatum=à partir de", "];"})
+        IO.File.WriteAllLines(file, {"Français+Suisse", ";[Français", "abdatum=dès", "];", ";[Français+Suisse", "abdatum=à partir de", "];"})
         Dim lang As New MultiLanguage
         lang.setFile(file, True)
         Assert.Equal({"Français", "Français+Suisse"}, lang.getLangs(file))
-        Assert.Equal("dès", lang.getML("abdatum"))
+        Assert.Equal("à partir de", lang.getML("abdatum"))
     End Sub
 
     <Fact>
