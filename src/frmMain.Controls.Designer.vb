@@ -67,4 +67,54 @@ Partial Class frmMain
     Friend WithEvents lbl_text As System.Windows.Forms.Label
     Friend WithEvents tb_text As System.Windows.Forms.TextBox
     Friend WithEvents lbluserfield1 As System.Windows.Forms.Label
+    Friend WithEvents lbluserfield2 As System.Windows.Forms.Label
+    Friend WithEvents lbluserfield3 As System.Windows.Forms.Label
+    Friend WithEvents btnmakestandardmain As System.Windows.Forms.Button
+    Friend WithEvents tmrDBcheck As System.Windows.Forms.Timer
+    Friend WithEvents cmnu_grid2 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuunlock As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmrDBstatusbar As System.Windows.Forms.Timer
+    Friend WithEvents MnuinfoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ss_register As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tabSumgrids As System.Windows.Forms.TabControl
+    Friend WithEvents Summe As System.Windows.Forms.TabPage
+    Friend WithEvents grdKontoSumme As System.Windows.Forms.DataGridView
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuexitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblKontoInfo As System.Windows.Forms.Label
+    Friend WithEvents grdKonto As System.Windows.Forms.DataGridView
+    Friend WithEvents tmrLicenseText As System.Windows.Forms.Timer
+    Friend WithEvents ss_capsLock As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ss_numLock As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ss_LicenceNo As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
+    Friend WithEvents MnuhelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuresetgridstate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnudatabaseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnudbconnectToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnudbuserchangeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnudbdisconnectToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnudbcreateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnudbsetupToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lbl_buchungnr As System.Windows.Forms.Label
+    Friend WithEvents tb_buchungnr As System.Windows.Forms.TextBox
+    Friend WithEvents cb_userfield1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cb_userfield2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cb_userfield3 As System.Windows.Forms.ComboBox
+    Friend WithEvents Summebefore As System.Windows.Forms.TabPage
+    Friend WithEvents grdKontosummebefore As System.Windows.Forms.DataGridView
+    Friend WithEvents Summebetween As System.Windows.Forms.TabPage
+    Friend WithEvents grdKontosummebetween As System.Windows.Forms.DataGridView
+    Friend WithEvents MnuCreateDummyDataToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cbfilterstate As System.Windows.Forms.CheckBox
+    Friend WithEvents MnudbtoolsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Mnudbtoolimportfromv2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lbl_groupTP As System.Windows.Forms.Label
+    Friend WithEvents cb_groupTP As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_groupLT As System.Windows.Forms.Label
+    Friend WithEvents cb_groupLT As System.Windows.Forms.ComboBox
+    Friend WithEvents MnudbbackupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnudbrestoreToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 End Class
