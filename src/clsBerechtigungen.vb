@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Separate edit, create and delete rights. A new instance grants none of them.
 ''' </summary>
-Public Class clsBerechtigungen1
+Public Class clsBerechtigungenEditCreateKill
     Private bEdit As Boolean
     Private bCreate As Boolean
     Private bKill As Boolean
@@ -49,7 +49,7 @@ End Class
 ''' <summary>
 ''' A single access right that starts denied.
 ''' </summary>
-Public Class clsBerechtigungen2
+Public Class clsBerechtigungenAccess
     Private bAccess As Boolean
 
 #Region " Properties "
@@ -75,7 +75,7 @@ End Class
 ''' <summary>
 ''' An access right plus one right covering both editing and creating. Both start denied.
 ''' </summary>
-Public Class clsBerechtigungen3
+Public Class clsBerechtigungenAccessEditCreate
     Private bAccess As Boolean
     Private bEditCreate As Boolean
 
@@ -112,7 +112,7 @@ End Class
 ''' <summary>
 ''' Creating is granted on its own, while editing and deleting share one right. Both start denied.
 ''' </summary>
-Public Class clsBerechtigungen4
+Public Class clsBerechtigungenEditKillCreate
     Private bCreate As Boolean
     Private bEditKill As Boolean
 

@@ -3,94 +3,94 @@
 ''' in clsBerechtigungen.
 ''' </summary>
 Public Class clsRechtgruppe
-    Private rTauschpartner As clsBerechtigungen1
-    Private rPalett As clsBerechtigungen1
-    Private rTransaction As clsBerechtigungen4
-    Private rAnalysis As clsBerechtigungen3
-    Private rSetup As clsBerechtigungen2
-    Private rDBlocking As clsBerechtigungen2
-    Private rGroups As clsBerechtigungen1
-    Private rGroupmembers As clsBerechtigungen2
+    Private rTauschpartner As clsBerechtigungenEditCreateKill
+    Private rPalett As clsBerechtigungenEditCreateKill
+    Private rTransaction As clsBerechtigungenEditKillCreate
+    Private rAnalysis As clsBerechtigungenAccessEditCreate
+    Private rSetup As clsBerechtigungenAccess
+    Private rDBlocking As clsBerechtigungenAccess
+    Private rGroups As clsBerechtigungenEditCreateKill
+    Private rGroupmembers As clsBerechtigungenAccess
 
 #Region " Properties "
 
     ' rightGroupDBlocking
-    Public Property rightGroupDBlocking() As clsBerechtigungen2
+    Public Property rightGroupDBlocking() As clsBerechtigungenAccess
         Get
             Return Me.rDBlocking
         End Get
-        Set(ByVal Value As clsBerechtigungen2)
+        Set(ByVal Value As clsBerechtigungenAccess)
             Me.rDBlocking = Value
         End Set
     End Property
 
     ' rightGroupTauschpartner
-    Public Property rightGroupTauschpartner() As clsBerechtigungen1
+    Public Property rightGroupTauschpartner() As clsBerechtigungenEditCreateKill
         Get
             Return Me.rTauschpartner
         End Get
-        Set(ByVal Value As clsBerechtigungen1)
+        Set(ByVal Value As clsBerechtigungenEditCreateKill)
             Me.rTauschpartner = Value
         End Set
     End Property
 
     ' rightGroupPalett
-    Public Property rightGroupPalett() As clsBerechtigungen1
+    Public Property rightGroupPalett() As clsBerechtigungenEditCreateKill
         Get
             Return Me.rPalett
         End Get
-        Set(ByVal Value As clsBerechtigungen1)
+        Set(ByVal Value As clsBerechtigungenEditCreateKill)
             Me.rPalett = Value
         End Set
     End Property
 
     ' rightGroupTransaction
-    Public Property rightGroupTransaction() As clsBerechtigungen4
+    Public Property rightGroupTransaction() As clsBerechtigungenEditKillCreate
         Get
             Return Me.rTransaction
         End Get
-        Set(ByVal Value As clsBerechtigungen4)
+        Set(ByVal Value As clsBerechtigungenEditKillCreate)
             Me.rTransaction = Value
         End Set
     End Property
 
 
     ' rightGroupAnalysis
-    Public Property rightGroupAnalysis() As clsBerechtigungen3
+    Public Property rightGroupAnalysis() As clsBerechtigungenAccessEditCreate
         Get
             Return Me.rAnalysis
         End Get
-        Set(ByVal Value As clsBerechtigungen3)
+        Set(ByVal Value As clsBerechtigungenAccessEditCreate)
             Me.rAnalysis = Value
         End Set
     End Property
 
     ' rightGroupSetup
-    Public Property rightGroupSetup() As clsBerechtigungen2
+    Public Property rightGroupSetup() As clsBerechtigungenAccess
         Get
             Return Me.rSetup
         End Get
-        Set(ByVal Value As clsBerechtigungen2)
+        Set(ByVal Value As clsBerechtigungenAccess)
             Me.rSetup = Value
         End Set
     End Property
 
     ' rightGroupGruppen
-    Public Property rightGroupGruppen() As clsBerechtigungen1
+    Public Property rightGroupGruppen() As clsBerechtigungenEditCreateKill
         Get
             Return Me.rGroups
         End Get
-        Set(ByVal Value As clsBerechtigungen1)
+        Set(ByVal Value As clsBerechtigungenEditCreateKill)
             Me.rGroups = Value
         End Set
     End Property
 
     ' rightGroupGruppenelemente
-    Public Property rightGroupGruppenelemente() As clsBerechtigungen2
+    Public Property rightGroupGruppenelemente() As clsBerechtigungenAccess
         Get
             Return Me.rGroupmembers
         End Get
-        Set(ByVal Value As clsBerechtigungen2)
+        Set(ByVal Value As clsBerechtigungenAccess)
             Me.rGroupmembers = Value
         End Set
     End Property
@@ -104,14 +104,14 @@ Public Class clsRechtgruppe
     ''' area must not pass it.
     ''' </summary>
     Public Sub New()
-        Me.rTauschpartner = New clsBerechtigungen1
-        Me.rPalett = New clsBerechtigungen1
-        Me.rTransaction = New clsBerechtigungen4
-        Me.rAnalysis = New clsBerechtigungen3
-        Me.rSetup = New clsBerechtigungen2
-        Me.rDBlocking = New clsBerechtigungen2
-        Me.rGroups = New clsBerechtigungen1
-        Me.rGroupmembers = New clsBerechtigungen2
+        Me.rTauschpartner = New clsBerechtigungenEditCreateKill
+        Me.rPalett = New clsBerechtigungenEditCreateKill
+        Me.rTransaction = New clsBerechtigungenEditKillCreate
+        Me.rAnalysis = New clsBerechtigungenAccessEditCreate
+        Me.rSetup = New clsBerechtigungenAccess
+        Me.rDBlocking = New clsBerechtigungenAccess
+        Me.rGroups = New clsBerechtigungenEditCreateKill
+        Me.rGroupmembers = New clsBerechtigungenAccess
     End Sub
 
 #End Region
