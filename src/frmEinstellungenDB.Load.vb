@@ -8,10 +8,10 @@ Partial Public Class frmEinstellungenDB
     Public Sub TreeNode_SetStateImageIndex(ByVal node As TreeNode, ByVal index As Integer)
         Dim tvi As New TVITEM()
         tvi.hItem = node.Handle
-        tvi.mask = &H8
+        tvi.mask = TVIF_STATE
         tvi.stateMask = TVIS_STATEIMAGEMASK
         ' The state image index sits in bits 12 to 15 of the item state, so index 2 becomes
-        ' &H2000. Mask &H8 marks only the state field as valid.
+        ' &H2000. TVIF_STATE marks only the state field as valid.
         tvi.state = index << 12
         SendMessage(node.TreeView.Handle, TVM_SETITEM, IntPtr.Zero, tvi)
     End Sub

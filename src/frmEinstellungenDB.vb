@@ -58,20 +58,18 @@ Partial Public Class frmEinstellungenDB
     ''' This bit tells the tree view that the state and state mask members of the TVITEM are filled
     ''' in. Without it the control ignores those members.
     ''' </summary>
-    Public Const TVIF_STATE As Int32 = 8
+    Public Const TVIF_STATE As Int32 = &H8
     ''' <summary>
-    ''' 61440 is &amp;HF000, which covers bits 12 to 15 of the item state where the state image
-    ''' index lives. An index n is written as n shifted left by 12, so index 1 gives 4096 and index
-    ''' 2 gives 8192. Index 0 shows no state image.
+    ''' Bits 12 to 15 of the item state, where the state image index lives. An index n is written
+    ''' as n shifted left by 12. Index 0 shows no state image.
     ''' </summary>
-    Public Const TVIS_STATEIMAGEMASK As Int32 = 61440
+    Public Const TVIS_STATEIMAGEMASK As Int32 = &HF000
     ''' <summary>
-    ''' 4352 is &amp;H1100, the base value of all tree view messages.
+    ''' The base value of all tree view messages.
     ''' </summary>
-    Public Const TV_FIRST As Int32 = 4352
+    Public Const TV_FIRST As Int32 = &H1100
     ''' <summary>
-    ''' Offset 63 gives 4415, the wide-character form of the set-item message. It pairs with the
-    ''' Auto declaration above.
+    ''' The wide-character form of the set-item message. It pairs with the Auto declaration above.
     ''' </summary>
     Public Const TVM_SETITEM As Int32 = TV_FIRST + 63
 
