@@ -3,7 +3,7 @@ Public NotInheritable Partial Class SplashScreen
     ''' <summary>
     ''' Shows only Major.Minor.Build; the revision number is left out.
     ''' </summary>
-    Private Sub SplashScreen1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub SplashScreen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Set up the dialog text at runtime according to the application's assembly information.  
 
         Version.Text = "Version " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build

@@ -12,7 +12,7 @@ Public Class frmEinstellungenClient
     ''' CloseWithOk is False for every close except OK, so the title-bar close also goes through the
     ''' unsaved-changes question.
     ''' </summary>
-    Private Sub frmEinstellungen_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmEinstellungenClient_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         'clean up
         If CloseWithOk Then
             'okay button clicked
@@ -36,7 +36,7 @@ Public Class frmEinstellungenClient
         tmpEinstellungen = Nothing
     End Sub
 
-    Private Sub frmEinstellungen_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub frmEinstellungenClient_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
         'TEST Button einblenden
         If Debugger.IsAttached Then

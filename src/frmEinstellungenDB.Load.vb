@@ -16,7 +16,7 @@ Partial Public Class frmEinstellungenDB
         SendMessage(node.TreeView.Handle, TVM_SETITEM, IntPtr.Zero, tvi)
     End Sub
 
-    Private Sub frmEinstellungen_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmEinstellungenDB_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'Abspeichern
         If closeWithOK Then
             If tmpEinstellungen.changed Then
@@ -64,7 +64,7 @@ Partial Public Class frmEinstellungenDB
     ''' Order matters here. Role visibility comes first, then loading the settings, then bindings,
     ''' and finally the lists that depend on loaded collections.
     ''' </summary>
-    Private Sub frmEinstellungen_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmEinstellungenDB_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ml.Language_Set(Me)
         'Init Setup-Treeview
         SetupListFromTabControl1.Init(tabSetup)

@@ -408,7 +408,7 @@ Partial Public Class frmEinstellungenDB
         MessageBox.Show(ml.getML("message031"), My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
-    Private Sub btnnunlocknextnum_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnunlocknextnum.Click
+    Private Sub btnunlocknextnum_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnunlocknextnum.Click
         ' The default button is No, so Enter alone does not unlock.
         Dim Eingabe As Windows.Forms.DialogResult = MessageBox.Show(ml.getML("message032"), My.Application.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
         If Eingabe = Windows.Forms.DialogResult.Yes Then

@@ -25,7 +25,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub btnerasemain_Click_1(sender As Object, e As EventArgs) Handles btnerasemain.Click
+    Private Sub btnerasemain_Click(sender As Object, e As EventArgs) Handles btnerasemain.Click
         If IsNothing(Database) Then
             Exit Sub
         End If
@@ -60,7 +60,7 @@ Partial Public Class frmMain
         grdKonto_Fill() 'grid neu füllen mit gefilterten LTs
     End Sub
 
-    Private Sub FlowLayoutPanel1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles FLPFilter.Resize
+    Private Sub FLPFilter_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles FLPFilter.Resize
         For Each tbFilter As Control In FLPFilter.Controls
             ' Six filter controls share each row after 60 px for spacing. For example, a 660 px
             ' panel gives 100 px each. The Double result is rounded when assigned to Width.
@@ -136,7 +136,7 @@ Partial Public Class frmMain
         tmrDBcheck.Enabled = True
     End Sub
 
-    Private Sub tmrDBstatuspic_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrDBstatusbar.Tick
+    Private Sub tmrDBstatusbar_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrDBstatusbar.Tick
         RefreshStatusBar()
         ' This timer fires once: tmrDBcheck enables it, and it switches itself off after one
         ' refresh.
@@ -415,7 +415,7 @@ Partial Public Class frmMain
         grdKonto_Fill()
     End Sub
 
-    Private Sub MnutestToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MnudbbackupToolStripMenuItem.Click
+    Private Sub MnudbbackupToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MnudbbackupToolStripMenuItem.Click
         MessageBox.Show(ml.getML("message048"), My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Dim filedialog As New FolderBrowserDialog
         filedialog.ShowDialog()

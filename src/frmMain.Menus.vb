@@ -93,7 +93,7 @@ Partial Public Class frmMain
 
 #Region "Menu"
 
-    Private Sub MnudatabaseToolStripMenuItem_DropDownOpening(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnudatabaseToolStripMenuItem.DropDownOpened
+    Private Sub MnudatabaseToolStripMenuItem_DropDownOpened(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnudatabaseToolStripMenuItem.DropDownOpened
         MnudbdisconnectToolStripMenuItem.Enabled = Not IsNothing(Database)
         ' Changing the user is offered only while connected and only when the system setting
         ' "benutzersteuerung" is exactly "1".

@@ -55,7 +55,7 @@ Public Class frmTauschpartner
 
 #Region "Tauschpartner-Details"
 
-    Private Sub btnOK_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnok.Click
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnok.Click
 
         ' The inactive flag is not bound, so it is copied into TP by hand before saving.
         TP.inactive = cb_inactive.Checked
