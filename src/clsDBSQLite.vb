@@ -71,7 +71,7 @@ Public Class clsDBSQLite
                     Err.Clear()
                 End Try
             End If
-            frmProgressbar.FillProgress(CDec(i), CDec(sSQL.Length - 2), sUpdate, frmMain, False)
+            frmProgressbar.FillProgress(i, sSQL.Length - 2, sUpdate, frmMain, False)
 
         Next
 

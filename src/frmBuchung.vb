@@ -131,14 +131,14 @@ Public Class frmBuchung
     Private Sub DoubleCheck(ByVal sender As Object, ByVal e As System.EventArgs)
 
         'feldname ist name ohne prefix
-        Dim felname As String = sender.name.ToString.Substring(2)
+        Dim feldname As String = sender.name.ToString.Substring(2)
 
         Dim value As String = sender.text.ToString
         Dim sql As String
         ' The column name is the control name minus its two-letter prefix (tbbelegnr -> belegnr,
         ' cbuserfield1 -> userfield1). Renaming a control therefore changes the queried column.
         ' The value goes through SQLConform before it is put into the quoted literal.
-        sql = "SELECT COUNT(" & felname & ") FROM bewegungen_kopf WHERE " & felname & " = '" & SQLConform(value) & "'"
+        sql = "SELECT COUNT(" & feldname & ") FROM bewegungen_kopf WHERE " & feldname & " = '" & SQLConform(value) & "'"
         Dim ds As DataSet = Database.DBSpecial.GetDataset(sql)
 
         'Wert NICHT UNIQUE
@@ -328,7 +328,7 @@ Public Class frmBuchung
 
     Private Sub cbnewlt_fill()
         Dim sql As String = ""
-        Dim ext2 As String = ""
+        Dim LTFilter As String = ""
 
         'wenn keine mehrfaehligen LT erlaubt sind: nur LT anzeigen, welche noch nicht verwendet werden
         If Not DBEinstellungen.BuchungAllowMultiLT Then
@@ -341,12 +341,12 @@ Public Class frmBuchung
                 LTGehabt = LTGehabt & itm.lt_key
             Next
             If LTGehabt <> "" Then
-                ext2 = "AND key NOT IN (" & LTGehabt & ")"
+                LTFilter = "AND key NOT IN (" & LTGehabt & ")"
             End If
         End If
 
         sql = "SELECT kurzbez, key " & _
-              "FROM ladungstraeger WHERE killed = 0 " & ext2 & _
+              "FROM ladungstraeger WHERE killed = 0 " & LTFilter & _
               " ORDER BY kurzbez"
 
         'eventhandler kurz aus- und einschalten, damit es wahrend des Befüllens nicht zu BuchungNeueBewegung kommt
@@ -380,15 +380,15 @@ Public Class frmBuchung
         'alle Werte dieses Datensatzes in die DB schreiben
 
         'sind pallettenbewegungen ausgefüllt?
-        Dim LandungsträgrBewegung As Boolean = False
+        Dim LadungstraegerBewegung As Boolean = False
         For Each itm As clsBewegungen In buchung.bewegungen
             ' A movement counts only with a quantity above zero on at least one side.
             If itm.tp1_lt > 0 Or itm.tp2_lt > 0 Then
-                LandungsträgrBewegung = True
+                LadungstraegerBewegung = True
                 Exit For
             End If
         Next
-        If Not LandungsträgrBewegung Then
+        If Not LadungstraegerBewegung Then
             ' An existing booking may be saved without movements after confirmation. A new one is
             ' closed unsaved and BuchungDone stays False.
             If buchung.kopf_key <> 0 Then
@@ -508,7 +508,7 @@ Public Class frmBuchung
 
         'ist der wert schon in der liste vorhanden? 
         Dim addbtn As Button
-        With CType(CType(sender, ComboBox), ComboBox)
+        With CType(sender, ComboBox)
             addbtn = CType(gb_buchungsinfo.Controls("FlowLayoutPanel1").Controls("btnadduserlist_" & UserfieldNo), Button)
 
             'wert in der ComboBox widerfindbar?
