@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Enthält die Clientdaten von allen Einstellungen
 ''' </summary>
-Public Class clsEinstellungenCLient
+Public Class clsEinstellungenClient
     Private bChanged As Boolean = False
 
     ''' <summary>

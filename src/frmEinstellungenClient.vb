@@ -1,11 +1,11 @@
 Imports System.IO
 
 ''' <summary>
-''' Settings dialog that edits a clsEinstellungenCLient loaded on open and saves it only when closed
+''' Settings dialog that edits a clsEinstellungenClient loaded on open and saves it only when closed
 ''' with OK.
 ''' </summary>
 Public Class frmEinstellungenClient
-    Public tmpEinstellungen As clsEinstellungenCLient
+    Public tmpEinstellungen As clsEinstellungenClient
     Private CloseWithOk As Boolean = False
 
     ''' <summary>
@@ -52,7 +52,7 @@ Public Class frmEinstellungenClient
         SetupListFromTabControl1.Init(tabSetup)
         ' The settings must be loaded before the bindings and the language list, which all read
         ' from them.
-        tmpEinstellungen = New clsEinstellungenCLient
+        tmpEinstellungen = New clsEinstellungenClient
         tmpEinstellungen.Load()
 
         cb_dbautoconnect.DataBindings.Add("Checked", tmpEinstellungen, "DBAutoconnect", True, DataSourceUpdateMode.OnPropertyChanged)
