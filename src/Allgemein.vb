@@ -764,7 +764,7 @@ Module Allgemein
     Public Function GetDBType() As clsDatenbank.DBTypes
         Dim databasetype As String = My.Settings.DBType
         If IsNumeric(databasetype) Then
-            If CInt(databasetype) >= 1 And CInt(databasetype) <= 2 Then
+            If CInt(databasetype) >= clsDatenbank.DBTypes.SQLite And CInt(databasetype) <= clsDatenbank.DBTypes.PostgreSQL Then
                 Return CInt(databasetype)
             Else
                 Return clsDatenbank.DBTypes.SQLite
