@@ -110,8 +110,8 @@ Public Class clsBenutzer
                 Dim i As Integer
                 For i = 0 To t.Rows.Count - 1
                     Me.sbenutzername = t.Rows(i).Item("benutzername").ToString
-                    ' The password is decoded here with True as the second argument and encoded in
-                    ' Update with False. The two calls must stay paired, or stored passwords no
+                    ' The password is decoded here with False as the second argument and encoded in
+                    ' Update with True. The two calls must stay paired, or stored passwords no
                     ' longer decode.
                     Me.skennwort = Allgemein.CodeString(t.Rows(i).Item("kennwort").ToString, False, False)
                     Me.rRechtgruppe = GetRightsFromString(t.Rows(i).Item("rechte").ToString)
